@@ -1,0 +1,56 @@
+Partial Class Frm_buchung
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ListView_Zimmerpreisgestaltung As ListView
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents CheckBox_Parkplatz As CheckBox
+    Friend WithEvents CheckBox_Haustier As CheckBox
+    Friend WithEvents CheckBox_Unvertraeglichkeit As CheckBox
+    Friend WithEvents CheckBox_Zustellbett As CheckBox
+    Friend WithEvents CheckBox_Geburtstag As CheckBox
+    Friend WithEvents NumericUpDown_Kinder As NumericUpDown
+    Friend WithEvents NumericUpDown_Erwachsene As NumericUpDown
+    Friend WithEvents CheckBox_LateCheckout As CheckBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents NumericUpDown_Menge As NumericUpDown
+    Friend WithEvents Button_PositionLoeschen As Button
+    Friend WithEvents Label44 As Label
+    Friend WithEvents Textbox_Positionsbezeichnung As TextBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Button_PositionAktualisieren As Button
+    Friend WithEvents Button_LeistungenSucheReset As Button
+    Friend WithEvents Label118 As Label
+    Friend WithEvents TextBox_LeistungenSuche As TextBox
+    Friend WithEvents Label117 As Label
+    Friend WithEvents Panel_RundumListViewLeistungen As Panel
+    Friend WithEvents ListView_Leistungen As ListView
+    Friend WithEvents Label3 As Label
+    Friend WithEvents NumericUpDown_LeistungenMenge As NumericUpDown
+    Friend WithEvents CheckBox_LeistungenistOrtstaxe As CheckBox
+    Friend WithEvents ComboBox_LeistungenSteuer As ComboBox
+    Friend WithEvents Label123 As Label
+    Friend WithEvents Button_LeistungenNeu As Button
+    Friend WithEvents TextBox_LeistungenBezeichnung As TextBox
+    Friend WithEvents Label121 As Label
+    Friend WithEvents Label122 As Label
+    Friend WithEvents Button_LeistungsFormularLeeren As Button
+    Friend WithEvents ComboBox_Gruppe As ComboBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Button_SucheFreieZimmer As Button
+    Friend WithEvents ComboBox_ZimmerKategorieInGruppenRes As ComboBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Button_GruppeBuchen As Button
+    Friend WithEvents Panel_RundUmGruppenVorschlag As Panel
+    Friend WithEvents ListView_Gruppenvorschlag As ListView
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Button_FormulaAktualisieren As Button
+    Friend WithEvents Label28 As Label
+    Friend WithEvents TextBox_IndividuellerRechnungstext As TextBox
+    Friend WithEvents ComboBox_Formular As ComboBox
+    Friend WithEvents Label27 As Label
+End Class
