@@ -4,7 +4,6 @@ Imports System.Net.WebRequestMethods
 Partial Public Class Frm_Einstellungen
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents CTRLX As Devices.Keyboard
 
     ''' <summary>
     ''' Only an exact match with Passwort unlocks the fiscal controls. On a mismatch the else branch
