@@ -186,7 +186,12 @@ Public Class Frm_Sicherungsdienst
         Try
             ' The count includes this process, so more than one means another copy is already
             ' running. If the lookup fails, startup goes on.
-            If Process.GetProcessesByName(System.IO.Path.GetFileNameWithoutExtension(Dateiname)).Length > 1 Then
+            Dim Anzahl = Process.GetProcessesByName(System.IO.Path.GetFileNameWithoutExtension(Dateiname)).Length
+            ' Under Mono the other copies bear the runtime's name; their command line names the program.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                Anzahl += Process.GetProcessesByName(System.IO.Path.GetFileNameWithoutExtension(Process.GetCurrentProcess.MainModule.FileName)).Count(Function(p) IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(Dateiname))
+            End If
+            If Anzahl > 1 Then
                 Return True
             Else
                 Return False
@@ -394,7 +399,8 @@ Public Class Frm_Sicherungsdienst
                 FileRelative = Strings.Right(File, Len(File) - Len(My.Settings.FlexX_Datenverzeichnis) - 1) 'relativen Pfad herausfischen
                 ' These are substring tests on the full path. "\Hand" matches any folder whose
                 ' name begins with Hand, and ".exe" also matches a folder name that contains it.
-                If InStr(File, "\Download\") = 0 And InStr(File, "\Hand") = 0 And InStr(File, "\PDF\") = 0 And InStr(File, "\Mobile\") = 0 And InStr(File, "\Temp\") = 0 And InStr(File, ".exe") = 0 And InStr(File, ".ico") = 0 And InStr(File, ".tmp") = 0 And InStr(File, ".dll") = 0 Then
+                Dim DateiPfad = File.Replace(IO.Path.DirectorySeparatorChar, "\"c)
+                If InStr(DateiPfad, "\Download\") = 0 And InStr(DateiPfad, "\Hand") = 0 And InStr(DateiPfad, "\PDF\") = 0 And InStr(DateiPfad, "\Mobile\") = 0 And InStr(DateiPfad, "\Temp\") = 0 And InStr(DateiPfad, ".exe") = 0 And InStr(DateiPfad, ".ico") = 0 And InStr(DateiPfad, ".tmp") = 0 And InStr(DateiPfad, ".dll") = 0 Then
                     'Dateien kopieren
                     Dateiname = IO.Path.GetFileName(FileRelative)
 
@@ -518,7 +524,8 @@ Public Class Frm_Sicherungsdienst
             Dim Pfad As String = ""
             For Each File In AllFiles
                 FileRelative = Strings.Right(File, Len(File) - Len(My.Settings.FlexX_Datenverzeichnis2) - 1) 'relativen Pfad herausfischen
-                If InStr(File, "\Download\") = 0 And InStr(File, "\Hand") = 0 And InStr(File, "\PDF\") = 0 And InStr(File, "\Mobile\") = 0 And InStr(File, "\Temp\") = 0 And InStr(File, ".exe") = 0 And InStr(File, ".ico") = 0 And InStr(File, ".tmp") = 0 And InStr(File, ".dll") = 0 Then
+                Dim DateiPfad = File.Replace(IO.Path.DirectorySeparatorChar, "\"c)
+                If InStr(DateiPfad, "\Download\") = 0 And InStr(DateiPfad, "\Hand") = 0 And InStr(DateiPfad, "\PDF\") = 0 And InStr(DateiPfad, "\Mobile\") = 0 And InStr(DateiPfad, "\Temp\") = 0 And InStr(DateiPfad, ".exe") = 0 And InStr(DateiPfad, ".ico") = 0 And InStr(DateiPfad, ".tmp") = 0 And InStr(DateiPfad, ".dll") = 0 Then
                     'Dateien kopieren
                     Dateiname = IO.Path.GetFileName(FileRelative)
 

@@ -184,9 +184,9 @@ Partial Public Class Frm_Berichte
                 ' the fiscal box is unticked. Raising Value above Maximum throws
                 ' ArgumentOutOfRangeException.
                 ProgressBar1.Value += 1
-                ' The fiscal block is printed only for country AT or DE. ToUpper makes the
-                ' comparison ignore case.
-                If EFSTA_STATE_Country.ToUpper = "AT" Or EFSTA_STATE_Country.ToUpper = "DE" Then
+                ' The fiscal block is printed only for country AT or DE, in any case. UCase
+                ' reads the unset country (EFSTA never asked) as empty.
+                If UCase(EFSTA_STATE_Country) = "AT" Or UCase(EFSTA_STATE_Country) = "DE" Then
                     .PenSize = 0
                     .SetFont("Arial", 10)
                     .TextBold = True
@@ -255,7 +255,8 @@ Partial Public Class Frm_Berichte
             Dim NettoC As Double = 0
             Dim NettoD As Double = 0
             Dim NettoE As Double = 0
-            For a As Integer = 1 To MaxRechnungenGeladen
+            ' LadeRechnungen fills RechnungenEinesKunden from index 0.
+            For a As Integer = 0 To MaxRechnungenGeladen - 1
                 If CLng(RechnungenEinesKunden(a).Rechnungsnummer_NODB) > Rechnungsnummermaximum Then Rechnungsnummermaximum = CLng(RechnungenEinesKunden(a).Rechnungsnummer_NODB)
                 If CLng(RechnungenEinesKunden(a).Rechnungsnummer_NODB) < Rechnungsnummerminimum Then Rechnungsnummerminimum = CLng(RechnungenEinesKunden(a).Rechnungsnummer_NODB)
 
@@ -283,7 +284,7 @@ Partial Public Class Frm_Berichte
             ' Revenue is grouped by the Bearbeiter text. A new name takes the first free slot.
             ' Once all MaxBenutzer slots hold names, an invoice from a further name is not
             ' counted.
-            For a As Integer = 1 To MaxRechnungenGeladen
+            For a As Integer = 0 To MaxRechnungenGeladen - 1
                 Dim BenutzerGefunden As Boolean = False
                 For b As Integer = 1 To MaxBenutzer
                     If KassierJournal(b).Name <> "" Then
@@ -363,7 +364,7 @@ Partial Public Class Frm_Berichte
                     .TextBold = False
                     .TextAlignment = TextAlignment.Left
 
-                    For b As Integer = 1 To MaxRechnungenGeladen
+                    For b As Integer = 0 To MaxRechnungenGeladen - 1
 
                         .TextAlignment = TextAlignment.Left
 
@@ -670,7 +671,7 @@ Partial Public Class Frm_Berichte
             End If
 
             'Zahlungseingänge
-            If CheckBox_B_Stornouebersicht.Checked Then
+            If CheckBox_B_Zahlungseingaenge.Checked Then
                 ' Payments are loaded for the same whole-day bounds as the invoices.
                 LadeZahlungenMehrere(DateTime.Parse(MonthCalendar_Bericht.SelectionStart.ToShortDateString), DateTime.Parse(MonthCalendar_Bericht.SelectionEnd.ToShortDateString))
 

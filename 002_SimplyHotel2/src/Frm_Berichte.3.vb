@@ -15,8 +15,6 @@ Partial Public Class Frm_Berichte
 
     Public Sub ErstelleXZBericht()
 
-        Dokumenttitel = BerichtsArt & ZBerichte(0).ZNummer_NODB.ToString
-
         ' The bar starts at 1 and is raised six times to 7, which stays within the maximum of
         ' 10.
         ProgressBar1.Maximum = 10
@@ -57,6 +55,8 @@ Partial Public Class Frm_Berichte
             ZBerichte(0).BerichtsDatum = Now
 
         End If
+
+        Dokumenttitel = BerichtsArt & ZBerichte(0).ZNummer_NODB.ToString
 
         LadeZahlBelegeNachBelegsnummern(ZBerichte(0).vonBeleg, ZBerichte(0).bisBeleg)
 

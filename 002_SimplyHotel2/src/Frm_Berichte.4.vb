@@ -1,7 +1,7 @@
 Partial Public Class Frm_Berichte
 	Inherits System.Windows.Forms.Form
 
-	Private Sub ListView_ZBerichte_Click(sender As Object, e As EventArgs)
+	Private Sub ListView_ZBerichte_Click(sender As Object, e As EventArgs) Handles ListView_ZBerichte.Click
 
 		If ListView_ZBerichte.SelectedItems.Count = 0 Then
 			Exit Sub
@@ -24,7 +24,7 @@ Partial Public Class Frm_Berichte
 
 	End Sub
 
-	Private Sub Button_HC_Bericht_Click(sender As Object, e As EventArgs)
+	Private Sub Button_HC_Bericht_Click(sender As Object, e As EventArgs) Handles Button_HC_Bericht.Click
 
 		VPEReport.CloseDoc()
 

@@ -563,9 +563,9 @@ Partial Public Class Frm_Berichte
             V.TextAlignment = TextAlignment.Right
 
             If PersonenEB > 0 Or PersonenKinder > 0 Then
-                V.WriteBox(leftspace, titeltextlinks, rightspace, VFREE, "Heute reisen an: " & MaxReservierungengeladen.ToString & " Zimmer (" & PersonenEB.ToString & " Erwachsene | " & PersonenKinder.ToString & " Kinder)")
+                V.WriteBox(leftspace, titeltextlinks, rightspace, VFREE, "Heute bleiben: " & MaxReservierungengeladen.ToString & " Zimmer (" & PersonenEB.ToString & " Erwachsene | " & PersonenKinder.ToString & " Kinder)")
             Else
-                V.WriteBox(leftspace, titeltextlinks, rightspace, VFREE, "Heute reisen an: " & MaxReservierungengeladen.ToString & " Zimmer")
+                V.WriteBox(leftspace, titeltextlinks, rightspace, VFREE, "Heute bleiben: " & MaxReservierungengeladen.ToString & " Zimmer")
             End If
 
             titeltextlinks = titeltextlinks + 1

@@ -11,27 +11,27 @@ Partial Public Class Frm_Berichte
 
 
     'Touristische Statistik
-    Private Sub Button_TS_aktuellerMonat_Click(sender As Object, e As EventArgs)
+    Private Sub Button_TS_aktuellerMonat_Click(sender As Object, e As EventArgs) Handles Button_TS_aktuellerMonat.Click
         DateTimePicker_TS.Value = Now
         ' "MMMM yyyy" follows the current culture. This label text is printed as the report month.
         Label_TS_Monat.Text = DateTimePicker_TS.Value.ToString("MMMM yyyy")
     End Sub
-    Private Sub Button_TS_vorigerMonat_Click(sender As Object, e As EventArgs)
+    Private Sub Button_TS_vorigerMonat_Click(sender As Object, e As EventArgs) Handles Button_TS_vorigerMonat.Click
         DateTimePicker_TS.Value = Now.AddMonths(-1)
         Label_TS_Monat.Text = DateTimePicker_TS.Value.ToString("MMMM yyyy")
     End Sub
 
-    Private Sub DateTimePicker_TS_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub DateTimePicker_TS_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker_TS.ValueChanged
         Label_TS_Monat.Text = DateTimePicker_TS.Value.ToString("MMMM yyyy")
     End Sub
 
-    Private Sub Button_TS_Erstellen_Click(sender As Object, e As EventArgs)
+    Private Sub Button_TS_Erstellen_Click(sender As Object, e As EventArgs) Handles Button_TS_Erstellen.Click
         'für Tourismusstatistik: vorbelegen
         Dim Zaehler, Ankuenfte, Uebernachtungen, SummeUebernachtungen As Integer
         'VPE wird geschlossen, damit bei weiteren Druckaufrufen das Controll nicht mehr aktiv ist.
         VPEReport.CloseDoc()
         Application.DoEvents()
-        Dokumenttitel = "Housekeepingbericht"
+        Dokumenttitel = "Tourismusstatistik " & Label_TS_Monat.Text
 
         ' The DoEvents calls in the loop let the form handle clicks, so the panel and button stay
         ' disabled until the statistic is built.
@@ -486,10 +486,10 @@ Partial Public Class Frm_Berichte
         End Select
     End Sub
 
-    Private Sub TextBox_TSGemeinde_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox_TSGemeinde_TextChanged(sender As Object, e As EventArgs) Handles TextBox_TSGemeinde.TextChanged
     End Sub
 
-    Private Sub TS_LostFocus(sender As Object, e As EventArgs)
+    Private Sub TS_LostFocus(sender As Object, e As EventArgs) Handles TextBox_TSGemeinde.LostFocus, TextBox_TS_Art.LostFocus, TextBox_TS_Adresse.LostFocus
         ' Persists the three report fields in the user settings.
         My.Settings.TSKennnummer = TextBox_TSGemeinde.Text
         My.Settings.TSArt = TextBox_TS_Art.Text
@@ -501,7 +501,7 @@ Partial Public Class Frm_Berichte
         ComboBox_Ausgabe.Text = My.Settings.AusgabeMedium
     End Sub
 
-    Private Sub Chart1_Click(sender As Object, e As EventArgs)
+    Private Sub Chart1_Click(sender As Object, e As EventArgs) Handles Chart1.Click
     End Sub
 
     Public Sub ZeigeHotelauslastung()
@@ -561,11 +561,148 @@ Partial Public Class Frm_Berichte
         Next JahresZaehler
         ListView_Hotelauslastung.EndUpdate()
     End Sub
-    Private Sub BTN_ChartsAktualisieren_Click(sender As Object, e As EventArgs)
+    Private Sub BTN_ChartsAktualisieren_Click(sender As Object, e As EventArgs) Handles BTN_ChartsAktualisieren.Click
         BerechneJahresauslastung(ComboBox_FUE_Jahr.Text, ComboBox_FUE_AnzahlJahre.Text)
         ZeigeGrafischenJahresVergleich(ComboBox_FUE_Jahr.Text, ComboBox_FUE_AnzahlJahre.Text)
         ZeigeHotelauslastung()
         ErstelleAuslastungsStatistik()
+    End Sub
+
+    ''' <summary>
+    ''' Auslastung in Prozent: gebuchte Zimmernächte je Monat durch (Zimmer, die als Zimmer zählen, mal Tage
+    ''' des Monats). Jahr in 1..12, das Vorjahr in 13..24 usw.
+    ''' </summary>
+    Public Sub BerechneJahresauslastung(Jahr As Integer, AnzahlJahre As Integer)
+        ReDim Auslastung(12 * AnzahlJahre)
+        FuerAuslastungVerfuegbareZimmer = 0
+        For z As Integer = 1 To Math.Min(Zimmer(1).AnzahlZimmerGlobal, MaxZimmerAnzahl)
+            If Zimmer(z).ZaehltAlsZimmer And Not Zimmer(z).IstLabel Then FuerAuslastungVerfuegbareZimmer += 1
+        Next
+        If FuerAuslastungVerfuegbareZimmer = 0 Then Exit Sub
+
+        For j As Integer = 0 To AnzahlJahre - 1
+            Dim Naechte(12) As Integer
+            LadeBuchungen(New Date(Jahr - j, 1, 1), New Date(Jahr - j, 12, 31))
+            For r As Integer = 1 To MaxReservierungengeladen
+                With Reservierungen(r)
+                    ' bestätigt, eingecheckt, ausgecheckt, abgerechnet
+                    If (.status = BuchungsBalkenState.bestaetigt Or (.status >= BuchungsBalkenState.einchecheckt And .status <= BuchungsBalkenState.abgerechnet)) And .zimmernummer >= 1 And .zimmernummer <= MaxZimmerAnzahl Then
+                        If Zimmer(.zimmernummer).ZaehltAlsZimmer And Not Zimmer(.zimmernummer).IstLabel Then
+                            Dim Tag As Date = .von.Date
+                            Do While Tag < .bis.Date
+                                If Tag.Year = Jahr - j Then Naechte(Tag.Month) += 1
+                                Tag = Tag.AddDays(1)
+                            Loop
+                        End If
+                    End If
+                End With
+            Next
+            For m As Integer = 1 To 12
+                Auslastung(12 * j + m) = Math.Round(Naechte(m) / (FuerAuslastungVerfuegbareZimmer * Date.DaysInMonth(Jahr - j, m)) * 100, 2)
+            Next
+        Next
+    End Sub
+
+    Public Sub ZeigeGrafischenJahresVergleich(Jahr As Integer, AnzahlJahre As Integer)
+        Chart1.Series.Clear()
+        For j As Integer = AnzahlJahre - 1 To 0 Step -1
+            Dim Reihe As New Series With {.Name = (Jahr - j).ToString, .ChartArea = "ChartArea1", .Legend = "Legend1"}
+            For m As Integer = 1 To 12
+                Reihe.Points.AddXY(MonthName(m, True), Auslastung(12 * j + m))
+            Next
+            Chart1.Series.Add(Reihe)
+        Next
+    End Sub
+
+    Public Sub ErstelleAuslastungsStatistik()
+        Dim AnzahlJahre As Integer = ComboBox_FUE_AnzahlJahre.Text
+        Dim letzteJahr As Integer = ComboBox_FUE_Jahr.Text
+        Dim Ypos As Double = 1.5
+        AktuelleSeite = 1
+        Dokumenttitel = "Hotelauslastung " & letzteJahr.ToString
+
+        With VPEReport
+            If .IsOpen() Then .CloseDoc()
+            .ToolBar = False
+            .BorderStyle = System.Windows.Forms.BorderStyle.None
+            .Rulers = False
+            .ExternalWindow = False
+            Panel_RundUmBericht.Controls.Add(VPEReport)
+            VPEReport.SetBounds(1, 1, Panel_RundUmBericht.Width - 2, Panel_RundUmBericht.Height - 2)
+            .OpenDoc()
+            .DevPaperFormat = PageFormat.A4
+            .PageWidth = 21
+            .PageHeight = 29.7
+            .DevPaperWidth = 21
+            .DevPaperHeight = 29.7
+            .GUITheme = GUITheme.Whidbey
+
+            .PenSize = 0
+            .TextAlignment = TextAlignment.Left
+            .SetFont("Arial", 12)
+            .TextBold = True
+            .WriteBox(2, Ypos, 19.5, VpeControl.VFREE, Rechnungsformular(1).Kopfzeile1 & "")
+            Ypos += .nHeight
+            .SetFont("Arial", 8)
+            .TextBold = False
+            .WriteBox(2, Ypos, 19.5, VpeControl.VFREE, Rechnungsformular(1).Kopfzeile2 & "")
+            Ypos += .nHeight
+            .WriteBox(2, Ypos, 19.5, VpeControl.VFREE, Rechnungsformular(1).Kopfzeile3 & "")
+            Ypos += .nHeight + 0.3
+            .PenSize = 0.03
+            .Line(2, Ypos, 19.5, Ypos)
+            .PenSize = 0
+            Ypos += 0.5
+            .TextAlignment = TextAlignment.Right
+            .WriteBox(2, 2, 19.5, VpeControl.VFREE, Now.ToLongDateString & " " & Now.ToShortTimeString)
+
+            .SetFont("Arial", 14)
+            .TextBold = True
+            .TextAlignment = TextAlignment.Left
+            .WriteBox(2, Ypos, 19.5, VpeControl.VFREE, "Hotelauslastung " & (letzteJahr - AnzahlJahre + 1).ToString & " - " & letzteJahr.ToString)
+            Ypos += .nHeight + 0.5
+
+            .SetFont("Arial", 10)
+            .WriteBox(2, Ypos, 6, VpeControl.VFREE, "Monat")
+            .TextAlignment = TextAlignment.Right
+            For j As Integer = 0 To AnzahlJahre - 1
+                .WriteBox(6, Ypos, 9 + 3 * j, VpeControl.VFREE, (letzteJahr - j).ToString)
+            Next
+            Ypos += .nHeight
+            .PenSize = 0.03
+            .Line(2, Ypos, 9 + 3 * (AnzahlJahre - 1), Ypos)
+            .PenSize = 0
+            Ypos += 0.2
+
+            .TextBold = False
+            For m As Integer = 1 To 12
+                .TextAlignment = TextAlignment.Left
+                .WriteBox(2, Ypos, 6, VpeControl.VFREE, MonthName(m, False))
+                .TextAlignment = TextAlignment.Right
+                For j As Integer = 0 To AnzahlJahre - 1
+                    .WriteBox(6, Ypos, 9 + 3 * j, VpeControl.VFREE, FormatNumber(Auslastung(12 * j + m), 2) & " %")
+                Next
+                Ypos += .nHeight
+            Next
+
+            Ypos += 0.5
+            .SetFont("Arial", 8)
+            .TextAlignment = TextAlignment.Left
+            .WriteBox(2, Ypos, 19.5, VpeControl.VFREE, "Gebuchte Zimmernächte je Monat im Verhältnis zu " & FuerAuslastungVerfuegbareZimmer.ToString & " Zimmern")
+            Ypos += .nHeight
+
+            If DemoModus Then
+                Ypos += 0.5
+                .TextAlignment = TextAlignment.Center
+                .TextColor = Color.Red
+                .WriteBox(2, Ypos, 19.5, VpeControl.VFREE, "Gedruckt mit der DEMOVERSION von Simply Hotel 2")
+                .TextColor = Color.Black
+            End If
+
+            .Preview()
+        End With
+
+        Button_BerichtAusgeben.Enabled = True
     End Sub
 
 

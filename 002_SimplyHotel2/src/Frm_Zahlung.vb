@@ -360,7 +360,7 @@ Public Class Frm_Zahlung
 
         Dim EintragNummer As Integer = ListView_GeleisteteZahlungen.SelectedItems(0).Index + 1
         Dim BelegLabel As String = Zahlungen(EintragNummer).FiscalCodeLabel
-        If Zahlungen(EintragNummer).bezahltam <> "" Then BelegLabel = "Zahlung verbucht am " & Left(Zahlungen(EintragNummer).bezahltam, 10)
+        If Zahlungen(EintragNummer).bezahltam <> "" Then BelegLabel = "Zahlung verbucht am " & Strings.Left(Zahlungen(EintragNummer).bezahltam, 10)
 
         DruckeBarbeleg(Zahlungen(EintragNummer).Belegnummer, Zahlungen(EintragNummer).Reservierungsnummer, Zahlungen(EintragNummer).Datum, Zahlungen(EintragNummer).Zahlart, Zahlungen(EintragNummer).Betrag, Zahlungen(EintragNummer).FiscalCodeMemo, BelegLabel, Frm_PDFViewer.Panel_RundUmPDF, Zahlungen(EintragNummer).FiscalCodeLabelDMemo)
     End Sub

@@ -5,7 +5,7 @@ Partial Public Class Frm_buchung
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub Frm_buchung_Load(sender As Object, e As EventArgs)
+    Private Sub Frm_buchung_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Button_Status_Checkin.BackColor = Buchungsbalken(3).Farbe
         Button_Status_Checkin.Text = Buchungsbalken(3).Bezeichnung
@@ -105,6 +105,8 @@ Partial Public Class Frm_buchung
         ' This runs after LadeMarketingCodes so the combo box is filled from the freshly loaded
         ' codes.
         BefuelleComboMitMarketingCodes()
+
+        ZeigeBuchungImFormular()
 
     End Sub
 

@@ -92,7 +92,7 @@ Partial Public Class Frm_buchung
                         Rechnung(1).NettoD += BuchungsPositionen(G).Menge * BuchungsPositionen(G).Preis / (100 + BuchungsPositionen(G).Steuersatz) * 100
                 End Select
                 'nur Übernachtungen
-                If Firmendaten(1).SteuersatzFuerLogis <> Firmendaten(1).Steuersatz1 And Firmendaten(1).SteuersatzFuerLogis <> Firmendaten(1).Steuersatz2 And Firmendaten(1).SteuersatzFuerLogis <> Firmendaten(1).Steuersatz3 And Firmendaten(1).SteuersatzFuerLogis <> Firmendaten(1).Steuersatz4 And Firmendaten(1).SteuersatzFuerLogis = RechnungsPositionen(G).Steuer Then
+                If Firmendaten(1).SteuersatzFuerLogis <> Firmendaten(1).Steuersatz1 And Firmendaten(1).SteuersatzFuerLogis <> Firmendaten(1).Steuersatz2 And Firmendaten(1).SteuersatzFuerLogis <> Firmendaten(1).Steuersatz3 And Firmendaten(1).SteuersatzFuerLogis <> Firmendaten(1).Steuersatz4 And Firmendaten(1).SteuersatzFuerLogis = BuchungsPositionen(G).Steuersatz Then
                     ' NettoE only collects when the lodging rate is none of the four configured
                     ' rates. It uses the same gross-to-net formula as A to D.
                     Rechnung(1).NettoE += BuchungsPositionen(G).Menge * BuchungsPositionen(G).Preis / (100 + BuchungsPositionen(G).Steuersatz) * 100
@@ -221,7 +221,7 @@ Partial Public Class Frm_buchung
             With ListView_Buchungspositionen.Items.Add(CStr("")) 'new row, pos nummer
                 .UseItemStyleForSubItems = False '----jede cell kann eine andere schriftfarbe haben!------
                 .SubItems.Add("") 'Selected
-                .SubItems.Add("A: " & FormatNumber(Firmendaten(1).Steuersatz2, 2) & "% MwSt. auf " & FormatNumber(Rechnung(1).NettoB, 2))
+                .SubItems.Add("B: " & FormatNumber(Firmendaten(1).Steuersatz2, 2) & "% MwSt. auf " & FormatNumber(Rechnung(1).NettoB, 2))
 
                 .SubItems.Add("")
                 .SubItems.Add(FormatNumber(Rechnung(1).NettoB / 100 * Firmendaten(1).Steuersatz2, 2))
@@ -233,7 +233,7 @@ Partial Public Class Frm_buchung
             With ListView_Buchungspositionen.Items.Add(CStr("")) 'new row, pos nummer
                 .UseItemStyleForSubItems = False '----jede cell kann eine andere schriftfarbe haben!------
                 .SubItems.Add("") 'Selected
-                .SubItems.Add("A: " & FormatNumber(Firmendaten(1).Steuersatz3, 2) & "% MwSt. auf " & FormatNumber(Rechnung(1).NettoC, 2))
+                .SubItems.Add("C: " & FormatNumber(Firmendaten(1).Steuersatz3, 2) & "% MwSt. auf " & FormatNumber(Rechnung(1).NettoC, 2))
 
                 .SubItems.Add("")
                 .SubItems.Add(FormatNumber(Rechnung(1).NettoC / 100 * Firmendaten(1).Steuersatz3, 2))
@@ -245,7 +245,7 @@ Partial Public Class Frm_buchung
             With ListView_Buchungspositionen.Items.Add(CStr("")) 'new row, pos nummer
                 .UseItemStyleForSubItems = False '----jede cell kann eine andere schriftfarbe haben!------
                 .SubItems.Add("") 'Selected
-                .SubItems.Add("A: " & FormatNumber(Firmendaten(1).Steuersatz4, 2) & "% MwSt. auf " & FormatNumber(Rechnung(1).NettoD, 2))
+                .SubItems.Add("D: " & FormatNumber(Firmendaten(1).Steuersatz4, 2) & "% MwSt. auf " & FormatNumber(Rechnung(1).NettoD, 2))
 
                 .SubItems.Add("")
                 .SubItems.Add(FormatNumber(Rechnung(1).NettoD / 100 * Firmendaten(1).Steuersatz4, 2))
@@ -257,7 +257,7 @@ Partial Public Class Frm_buchung
             With ListView_Buchungspositionen.Items.Add(CStr("")) 'new row, pos nummer
                 .UseItemStyleForSubItems = False '----jede cell kann eine andere schriftfarbe haben!------
                 .SubItems.Add("") 'Selected
-                .SubItems.Add("A: " & FormatNumber(Firmendaten(1).SteuersatzFuerLogis, 2) & "% MwSt. auf " & FormatNumber(Rechnung(1).NettoE, 2))
+                .SubItems.Add("E: " & FormatNumber(Firmendaten(1).SteuersatzFuerLogis, 2) & "% MwSt. auf " & FormatNumber(Rechnung(1).NettoE, 2))
 
                 .SubItems.Add("")
                 .SubItems.Add(FormatNumber(Rechnung(1).NettoE / 100 * Firmendaten(1).SteuersatzFuerLogis, 2))
@@ -467,7 +467,7 @@ Partial Public Class Frm_buchung
     ''' <summary>
     ''' Shows the basic data tab in the same spot and size as the other tab panels.
     ''' </summary>
-    Private Sub Button_Grunddaten_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Grunddaten_Click(sender As Object, e As EventArgs) Handles Button_Grunddaten.Click
 
         ' Resetting first leaves exactly one highlighted button and one visible panel.
         ResetteAllePanels()
@@ -511,7 +511,7 @@ Partial Public Class Frm_buchung
         Panel_Rechnungsvorschau.Visible = False
 
     End Sub
-    Private Sub Button_Leistungen_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Leistungen_Click(sender As Object, e As EventArgs) Handles Button_Leistungen.Click
 
         ResetteAllePanels()
 

@@ -153,6 +153,7 @@ Module MDL_EFSTADE
             Dim myStreamReader As New IO.StreamReader(responseStream)
             'Alle Zeichen aus dem Stream auslesen
             Dim SendString As String = myStreamReader.ReadToEnd()
+            response.Close()
             Frm_Hauptform.RichTextBox_FiscalLog.Text &= vbCrLf & "RECEIVE: " & vbCrLf & SendString & vbCrLf
             ' A reply containing "TraSC" answers a TraS start request (see EFSTAD_GetNewTID) and
             ' carries only StartD and TID. RC, SQ, TN and Code then stay unset, and the function
@@ -580,6 +581,7 @@ Module MDL_EFSTADE
             Dim responseStream As IO.Stream = response.GetResponseStream()
             Dim myStreamReader As New IO.StreamReader(responseStream)
             Dim SendString As String = myStreamReader.ReadToEnd()
+            response.Close()
             Frm_Hauptform.RichTextBox_FiscalLog.Text &= vbCrLf & "RECEIVE: " & vbCrLf & SendString & vbCrLf
             EFSTAD_GlobalEmpfangsString = SendString
 

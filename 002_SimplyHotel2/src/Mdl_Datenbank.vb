@@ -225,6 +225,8 @@ Module Mdl_Datenbank
 
             sFeldTyp = structfield.FieldType.ToString
             sFeldName = structfield.Name
+            ' A field named ID is the table's own ID column (master data: the array index).
+            If UCase(sFeldName) = "ID" Then Continue For
             Select Case sFeldTyp
                 Case "System.String" 'Text
                     If UCase(Right(sFeldName, 4)) = "MEMO" Then 'Memo
@@ -252,6 +254,98 @@ Module Mdl_Datenbank
         DBConn.Close()
         DBComm.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' Master data live in stammdaten.sh2, one table per structure, made on first start by
+    ''' ErstelleStammdaten. The table's ID is the array index (a structure field named ID gets it
+    ''' too); empty slots have no row. Returns the highest index loaded.
+    ''' </summary>
+    Function LadeStammdaten(Tabelle As String, Daten As Array) As Integer
+        Dim sDatei As String = Path.Combine(SH2_Datenordner, "stammdaten.sh2")
+        If Not File.Exists(sDatei) Then ErstelleStammdaten()
+
+        Array.Clear(Daten, 0, Daten.Length)
+        Dim iHoechsterIndex As Integer = 0
+        Dim objDBConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & sDatei & ";Mode=Read; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
+        Dim objDbcommand = New OleDbCommand("SELECT * FROM " & Tabelle & " ORDER BY ID", objDBConn)
+        objDBConn.Open()
+        Dim objDBReader = objDbcommand.ExecuteReader()
+        Do While objDBReader.Read()
+            Dim i As Integer = CInt(objDBReader("ID"))
+            If i < 0 Or i > Daten.GetUpperBound(0) Then Continue Do
+            ' The slot comes boxed; SetValue changes the box, which then goes back into the array.
+            ' (As Object, VB would copy the box on every assignment and call.)
+            Dim Eintrag As ValueType = CType(Daten.GetValue(i), ValueType)
+            For Each Feld As FieldInfo In Eintrag.GetType.GetFields()
+                If IstStammdatenFeld(Feld) Or UCase(Feld.Name) = "ID" Then
+                    Dim Wert As Object = objDBReader(Feld.Name)
+                    If Not IsDBNull(Wert) Then Feld.SetValue(Eintrag, Convert.ChangeType(Wert, Feld.FieldType))
+                End If
+            Next
+            Daten.SetValue(Eintrag, i)
+            iHoechsterIndex = i
+        Loop
+        objDBReader.Close()
+        objDBConn.Close()
+        objDbcommand.Dispose()
+        Return iHoechsterIndex
+    End Function
+
+    ''' <summary>
+    ''' Replaces the rows of a master data table with the array's filled slots (see LadeStammdaten).
+    ''' </summary>
+    Sub SpeichereStammdaten(Tabelle As String, Daten As Array)
+        Dim objDBConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(SH2_Datenordner, "stammdaten.sh2") & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
+        objDBConn.Open()
+        Dim objDbcommand = New OleDbCommand("DELETE FROM " & Tabelle, objDBConn)
+        objDbcommand.ExecuteNonQuery()
+        objDbcommand.Dispose()
+
+        For i As Integer = 0 To Daten.GetUpperBound(0)
+            Dim Eintrag As Object = Daten.GetValue(i)
+            Dim sSpalten As String = "ID", sWerte As String = "?", bLeer As Boolean = True
+            objDbcommand = New OleDbCommand()
+            objDbcommand.Connection = objDBConn
+            objDbcommand.Parameters.AddWithValue("?", i)
+            For Each Feld As FieldInfo In Eintrag.GetType.GetFields()
+                If IstStammdatenFeld(Feld) Then
+                    Dim Wert As Object = Feld.GetValue(Eintrag)
+                    If Feld.FieldType Is GetType(String) Then
+                        Wert = If(Wert, "")
+                        If CStr(Wert) <> "" Then bLeer = False
+                    ElseIf Not Wert.Equals(Activator.CreateInstance(Feld.FieldType)) Then
+                        bLeer = False
+                    ElseIf Feld.FieldType Is GetType(Date) Then
+                        ' Jet takes no date before the year 100, so an unset date stays empty.
+                        Wert = DBNull.Value
+                    End If
+                    sSpalten &= ", " & Feld.Name
+                    sWerte &= ", ?"
+                    objDbcommand.Parameters.AddWithValue("?", Wert)
+                End If
+            Next
+            If Not bLeer Then
+                objDbcommand.CommandText = "INSERT INTO " & Tabelle & " (" & sSpalten & ") values (" & sWerte & ")"
+                objDbcommand.ExecuteNonQuery()
+            End If
+            objDbcommand.Dispose()
+        Next
+        objDBConn.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The fields that ErstelleDatenbankTabelle turns into columns, apart from ID.
+    ''' </summary>
+    Private Function IstStammdatenFeld(Feld As FieldInfo) As Boolean
+        If UCase(Feld.Name) = "ID" Then Return False
+        Select Case Feld.FieldType.ToString
+            Case "System.String"
+                Return UCase(Right(Feld.Name, 4)) <> "NODB"
+            Case "System.Boolean", "System.Int32", "System.Int64", "System.Double", "System.DateTime"
+                Return True
+        End Select
+        Return False
+    End Function
 
     Sub ErstelleDemoReservierungen(Optional TageInDieVergangenheit As Integer = -60, Optional BuchungenInDieZukunft As Integer = 200)
 

@@ -16,7 +16,7 @@ Public Module mdl_Einstellungen
                     If p.Property.PropertyType.ToString = "System.Drawing.Color" Then
                         file.WriteLine(p.Property.PropertyType.ToString & trennzeichen & p.Name & trennzeichen & CType(p.PropertyValue, Drawing.Color).ToArgb().ToString())
                     Else
-                        file.WriteLine(p.Property.PropertyType.ToString & trennzeichen & p.Name & trennzeichen & p.SerializedValue.ToString)
+                        file.WriteLine(p.Property.PropertyType.ToString & trennzeichen & p.Name & trennzeichen & Convert.ToString(p.PropertyValue, Globalization.CultureInfo.InvariantCulture))
                     End If
                 Next
             End Using
@@ -30,7 +30,7 @@ Public Module mdl_Einstellungen
                     If p.Property.PropertyType.ToString = "System.Drawing.Color" Then
                         file.WriteLine(p.Property.PropertyType.ToString & trennzeichen & p.Name & trennzeichen & CType(p.PropertyValue, Drawing.Color).ToArgb().ToString())
                     Else
-                        file.WriteLine(p.Property.PropertyType.ToString & trennzeichen & p.Name & trennzeichen & p.SerializedValue.ToString)
+                        file.WriteLine(p.Property.PropertyType.ToString & trennzeichen & p.Name & trennzeichen & Convert.ToString(p.PropertyValue, Globalization.CultureInfo.InvariantCulture))
                     End If
                 Next
             End Using
@@ -72,7 +72,7 @@ Public Module mdl_Einstellungen
                         Case "System.Int32"
                             My.Settings(values(1)) = CInt(values(2))
                         Case "System.Double"
-                            My.Settings(values(1)) = CDbl(values(2))
+                            My.Settings(values(1)) = Val(values(2))
                         Case "System.Drawing.Color"
                             My.Settings(values(1)) = Drawing.Color.FromArgb(CInt(values(2)))
                     End Select

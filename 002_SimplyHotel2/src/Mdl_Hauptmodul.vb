@@ -1052,7 +1052,7 @@ Module Mdl_Hauptmodul
             Frm_AboutMini.Label_Statustext.Text = "Prüfe Lizenzsstatus ..."
             Frm_AboutMini.Label_Statustext.Refresh()
             Application.DoEvents()
-            UebermittleLizenzdaten()
+            UebermittleAPILizenzdaten()
 
             Frm_about.Label_Einzelstatus.Text = "Gleiche Lizenzdaten ab ...."
             Frm_about.Label_Einzelstatus.Refresh()

@@ -53,6 +53,7 @@ Module mdl_EFSTA
                 Dim responseDataStream As Stream = webResponse_EFSTA.GetResponseStream()
                 Dim Responsereader As New StreamReader(responseDataStream)
                 Dim EFSTA_Response As String = Responsereader.ReadToEnd()
+                webResponse_EFSTA.Close()
                 Frm_Hauptform.RichTextBox_FiscalLog.Text += vbCrLf & "RECEIVE: " & vbCrLf & EFSTA_Response & vbCrLf
                 EFSTA_TRAC_ResultRC = LeseWertAusItem(EFSTA_Response, "Result RC")
                 EFSTA_TRAC_Link = LeseWertAusXML(EFSTA_Response, "/TraC/Fis/Link")

@@ -823,6 +823,30 @@ Namespace My
                 Me("LetzteDatensicherung") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property CM_ServerURL() As String
+            Get
+                Return CType(Me("CM_ServerURL"),String)
+            End Get
+            Set
+                Me("CM_ServerURL") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property APP_ServerURL() As String
+            Get
+                Return CType(Me("APP_ServerURL"),String)
+            End Get
+            Set
+                Me("APP_ServerURL") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,3 @@
+Public Class Frm_DatenGrid
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Frm_about
+
+End Class
