@@ -159,8 +159,9 @@ Public Class Frm_Sicherungsdienst
         End If
 
         If Me.WindowState = FormWindowState.Minimized Then
-            ' When minimized, the form is left only as the tray icon.
-            Me.ShowInTaskbar = False
+            ' When minimized, the form is left only as the tray icon. The taskbar change recreates
+            ' the window, so it waits until the form is shown: on Mono, doing it inside Load hangs.
+            Me.BeginInvoke(Sub() Me.ShowInTaskbar = False)
 
             Me.WindowState = FormWindowState.Minimized
             NotifyIcon1.Visible = True

@@ -2,7 +2,7 @@ Partial Public Class Frm_Berichte
     Inherits System.Windows.Forms.Form
 
     Private Sub Frm_Berichte_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ClientSize = New Size(1264, 761)
+        ClientSize = New Size(Panel_BerichteTitel.Width - 2, ClientSize.Height)
 
         TextBox_TSGemeinde.Text = My.Settings.TSKennnummer
         TextBox_TS_Art.Text = My.Settings.TSArt

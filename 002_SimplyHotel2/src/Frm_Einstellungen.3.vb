@@ -10,7 +10,7 @@ Partial Public Class Frm_Einstellungen
     ''' locks most of them again, but leaves CheckBox_EFSTAverwenden, CheckBox_EFSTA_Statusfenster
     ''' and Button_KassenID_D_Speichern as they were.
     ''' </summary>
-    Private Sub TextBox_Admin_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox_Admin_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox_Admin.KeyUp
         Dim Passwort As String = "***"
         If TextBox_Admin.Text = Passwort Then
             Panel_FiscalTop.Enabled = True
@@ -43,12 +43,12 @@ Partial Public Class Frm_Einstellungen
     ''' <summary>
     ''' The register ID is persisted to disk as soon as the box loses focus.
     ''' </summary>
-    Private Sub TextBox_Kassennummer_LostFocus(sender As Object, e As EventArgs)
+    Private Sub TextBox_Kassennummer_LostFocus(sender As Object, e As EventArgs) Handles TextBox_Kassennummer.LostFocus
         My.Settings.EFSTA_Kassennummer = TextBox_Kassennummer.Text
         My.Settings.Save()
     End Sub
 
-    Private Sub PictureBox10_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub PictureBox10_MouseClick(sender As Object, e As MouseEventArgs) Handles PictureBox10.MouseClick
         ' Ctrl must be held during the click, and the fiscal panel must already be unlocked by the
         ' admin password.
         If CTRLX.CtrlKeyDown And Panel_FiscalTop.Enabled Then
@@ -56,7 +56,7 @@ Partial Public Class Frm_Einstellungen
         End If
     End Sub
 
-    Private Sub TextBox_EFSTA_IP_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox_EFSTA_IP_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox_EFSTA_IP.KeyUp
         My.Settings.EFSTA_IP = TextBox_EFSTA_IP.Text
         LinkLabel_EFSTADienst.Text = "http://" & TextBox_EFSTA_IP.Text & ":5618/config"
         LinkLabel_Efsta_cfg.Text = "http://" & TextBox_EFSTA_IP.Text & ":5618/demo/cfg"
@@ -66,7 +66,7 @@ Partial Public Class Frm_Einstellungen
     ''' Click fires after Checked has already toggled, so both checks below can undo it. Both checks
     ''' run, so both messages can appear.
     ''' </summary>
-    Private Sub CheckBox_EFSTAverwenden_Click(sender As Object, e As EventArgs)
+    Private Sub CheckBox_EFSTAverwenden_Click(sender As Object, e As EventArgs) Handles CheckBox_EFSTAverwenden.Click
         ' This compares the stored country from the previous save, not the current combo
         ' selection. The register ID is required only when that stored value is 2.
         If TextBox_KassennummerTT.Text = "" And My.Settings.EFSTA_Land = 2 Then
@@ -86,12 +86,12 @@ Partial Public Class Frm_Einstellungen
         My.Settings.Save()
     End Sub
 
-    Private Sub CheckBox_EFSTA_Statusfenster_Click(sender As Object, e As EventArgs)
+    Private Sub CheckBox_EFSTA_Statusfenster_Click(sender As Object, e As EventArgs) Handles CheckBox_EFSTA_Statusfenster.Click
         My.Settings.EFSTA_StatusFensterAnzeigen = CheckBox_EFSTA_Statusfenster.Checked
         My.Settings.Save()
     End Sub
 
-    Private Sub Button_EFSTADEPExport_Click(sender As Object, e As EventArgs)
+    Private Sub Button_EFSTADEPExport_Click(sender As Object, e As EventArgs) Handles Button_EFSTADEPExport.Click
         ' Export, backup and zero receipt share the same two guards. A configured ID and IP are
         ' not enough: the service must also be switched on.
         If My.Settings.EFSTA_Kassennummer = "" Or My.Settings.EFSTA_IP = "" Then
@@ -113,7 +113,7 @@ Partial Public Class Frm_Einstellungen
         End If
     End Sub
 
-    Private Sub Button_EFRBACKUP_Click(sender As Object, e As EventArgs)
+    Private Sub Button_EFRBACKUP_Click(sender As Object, e As EventArgs) Handles Button_EFRBACKUP.Click
         If My.Settings.EFSTA_Kassennummer = "" Or My.Settings.EFSTA_IP = "" Then
             MessageBox.Show("Sie müssen zuerst alle erforderlichen Parameter definieren: EFR-IP und Kassen-ID!", "Fehlende Informationen", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -139,7 +139,7 @@ Partial Public Class Frm_Einstellungen
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button_Nullbeleg_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Nullbeleg_Click(sender As Object, e As EventArgs) Handles Button_Nullbeleg.Click
         If My.Settings.EFSTA_Kassennummer = "" Or My.Settings.EFSTA_IP = "" Then
             MessageBox.Show("Sie müssen zuerst alle erforderlichen Parameter definieren: EFR-IP und Kassen-ID!", "Fehlende Informationen", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -159,17 +159,18 @@ Partial Public Class Frm_Einstellungen
         Button_Nullbeleg.Enabled = True
     End Sub
 
-    Private Sub CheckBox_RestaurantDurchlaeufer_Click(sender As Object, e As EventArgs) Handles CheckBox_RestaurantDurchlaeufer.Click
+    Private Sub CheckBox_RestaurantDurchlaeufer_Click(sender As Object, e As EventArgs) Handles CheckBox_RestaurantDurchlaeufer.Click, CheckBox_RestaurantDurchlaeufer.CheckedChanged
+        If NochImLadeVorgang Then Exit Sub
         ' This changes the setting in memory only. It reaches disk with a later Save, such as the
         ' one in Button_APPUpload_Click.
         My.Settings.HS3Steuerfrei = CheckBox_RestaurantDurchlaeufer.Checked
     End Sub
 
-    Private Sub CheckBox_RestaurantleistungenZusatzoptionen_Click(sender As Object, e As EventArgs)
+    Private Sub CheckBox_RestaurantleistungenZusatzoptionen_Click(sender As Object, e As EventArgs) Handles CheckBox_RestaurantleistungenZusatzoptionen.Click
         My.Settings.HS3Zusatzoptionen = CheckBox_RestaurantleistungenZusatzoptionen.Checked
     End Sub
 
-    Private Sub LinkLabel_EFSTADienst_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel_EFSTADienst_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel_EFSTADienst.LinkClicked
         Process.Start(LinkLabel_EFSTADienst.Text)
     End Sub
 
@@ -468,7 +469,7 @@ Partial Public Class Frm_Einstellungen
         ListView_CMKat.EndUpdate()
     End Sub
 
-    Private Sub Button_CMBrowseraktualisieren_Click(sender As Object, e As EventArgs)
+    Private Sub Button_CMBrowseraktualisieren_Click(sender As Object, e As EventArgs) Handles Button_CMBrowseraktualisieren.Click
         WebBrowser1.Navigate("https://portal.example/login.asp" & Logindaten)
     End Sub
 
@@ -476,7 +477,7 @@ Partial Public Class Frm_Einstellungen
         My.Settings.CM_PropertyID = TextBox_CM_PropertyID.Text
     End Sub
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs)    'Pingtest
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click    'Pingtest
         ' Every test first pings the channel manager. A reply without "<Success/>" stops the test.
         Dim ServerAntwort As String = Modul_OTA_PingRQ("Pingtest_SH2")
 
@@ -494,7 +495,7 @@ Partial Public Class Frm_Einstellungen
 
     End Sub
 
-    Private Sub Button10_Click(sender As Object, e As EventArgs)
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim ServerAntwort As String = Modul_OTA_PingRQ("Pingtest_SH2")
 
         If InStr(ServerAntwort, "<Success/>") = 0 Then
@@ -510,7 +511,7 @@ Partial Public Class Frm_Einstellungen
 
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Me.Cursor = Cursors.WaitCursor
 
         Dim ServerAntwort As String = Modul_OTA_PingRQ("Pingtest_SH2")
@@ -535,7 +536,7 @@ Partial Public Class Frm_Einstellungen
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button13_Click(sender As Object, e As EventArgs)
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         Dim ServerAntwort As String = Modul_OTA_PingRQ("Pingtest_SH2")
 
         If InStr(ServerAntwort, "<Success/>") = 0 Then

@@ -6,7 +6,7 @@ Imports System.Web.Script.Serialization
 Partial Public Class Frm_Einstellungen
     Inherits Form
 
-    Private Sub Button_CM_Hotelinfos_Click(sender As Object, e As EventArgs)
+    Private Sub Button_CM_Hotelinfos_Click(sender As Object, e As EventArgs) Handles Button_CM_Hotelinfos.Click
         If My.Settings.CM_PropertyID = "" Then
             MessageBox.Show("Property-ID nicht angegeben", "Wichtige Daten fehlen", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -230,7 +230,7 @@ Partial Public Class Frm_Einstellungen
         ListView_CM_Hotelinfos.EndUpdate()
     End Sub
 
-    Private Sub LinkLabel_CM_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel_CM_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel_CM.LinkClicked
         ' The label text is passed to the shell's default handler, so it must be a URL or a path
         ' it can open.
         System.Diagnostics.Process.Start(LinkLabel_CM.Text)
@@ -253,7 +253,7 @@ Partial Public Class Frm_Einstellungen
     End Sub
 
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Me.Cursor = Cursors.WaitCursor
         Dim Anfrage As String = Modul_OTA_PingRQ("Pingtest_SH2")
         If InStr(Anfrage, "<Success/>") = 0 Then
@@ -291,7 +291,7 @@ Partial Public Class Frm_Einstellungen
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button_CM_Preishochladen_Click(sender As Object, e As EventArgs)
+    Private Sub Button_CM_Preishochladen_Click(sender As Object, e As EventArgs) Handles Button_CM_Preishochladen.Click
         If My.Settings.CM_PropertyID = "" Then
             MessageBox.Show("Property-ID nicht angegeben", "Wichtige Daten fehlen", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -343,23 +343,23 @@ Partial Public Class Frm_Einstellungen
         My.Settings.CM_Intervall = 0
     End Sub
 
-    Private Sub RadioButton_CM_IntervallBuchung_Click(sender As Object, e As EventArgs)
+    Private Sub RadioButton_CM_IntervallBuchung_Click(sender As Object, e As EventArgs) Handles RadioButton_CM_IntervallBuchung.Click
         My.Settings.CM_Intervall = 1
     End Sub
 
-    Private Sub RadioButton_CM_IntervallManuell_Click(sender As Object, e As EventArgs)
+    Private Sub RadioButton_CM_IntervallManuell_Click(sender As Object, e As EventArgs) Handles RadioButton_CM_IntervallManuell.Click
         My.Settings.CM_Intervall = 2
     End Sub
 
-    Private Sub RadioButton_CM_CM_Click(sender As Object, e As EventArgs)
+    Private Sub RadioButton_CM_CM_Click(sender As Object, e As EventArgs) Handles RadioButton_CM_CM.Click
         My.Settings.CM_PreiseAus = 0
     End Sub
 
-    Private Sub RadioButton_CM_SH2_Click(sender As Object, e As EventArgs)
+    Private Sub RadioButton_CM_SH2_Click(sender As Object, e As EventArgs) Handles RadioButton_CM_SH2.Click
         My.Settings.CM_PreiseAus = 1
     End Sub
 
-    Private Sub ComboBox_AbrufIntervall_LostFocus(sender As Object, e As EventArgs)
+    Private Sub ComboBox_AbrufIntervall_LostFocus(sender As Object, e As EventArgs) Handles ComboBox_AbrufIntervall.LostFocus
         ' Text that is not numeric falls back to 10. CInt rounds decimals to the nearest even
         ' number, so "2.5" is stored as 2.
         If IsNumeric(ComboBox_AbrufIntervall.Text) = False Then
@@ -368,35 +368,35 @@ Partial Public Class Frm_Einstellungen
         My.Settings.CM_BuchungenAbholenIntervall = CInt(ComboBox_AbrufIntervall.Text)
     End Sub
 
-    Private Sub NumericUpDown_CM_X2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown_CM_X2_LostFocus(sender As Object, e As EventArgs) Handles NumericUpDown_CM_X2.LostFocus
         My.Settings.CM_AusLastungUeber = NumericUpDown_CM_X2.Value
     End Sub
 
-    Private Sub NumericUpDown_CM_Y2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown_CM_Y2_LostFocus(sender As Object, e As EventArgs) Handles NumericUpDown_CM_Y2.LostFocus
         My.Settings.CM_AusLastungUeberErhoehen = NumericUpDown_CM_Y2.Value
     End Sub
 
-    Private Sub NumericUpDown_CM_X1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown_CM_X1_LostFocus(sender As Object, e As EventArgs) Handles NumericUpDown_CM_X1.LostFocus
         My.Settings.CM_AusLastungUnter = NumericUpDown_CM_X1.Value
     End Sub
 
-    Private Sub NumericUpDown_CM_Y1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown_CM_Y1_LostFocus(sender As Object, e As EventArgs) Handles NumericUpDown_CM_Y1.LostFocus
         My.Settings.CM_AusLastungUnterReduzieren = NumericUpDown_CM_Y1.Value
     End Sub
 
-    Private Sub Label97_Click(sender As Object, e As EventArgs)
+    Private Sub Label97_Click(sender As Object, e As EventArgs) Handles Label97.Click
 
     End Sub
 
-    Private Sub Button_Preisvorschau_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Preisvorschau_Click(sender As Object, e As EventArgs) Handles Button_Preisvorschau.Click
         Frm_Channelmanager.ShowDialog()
     End Sub
 
-    Private Sub CheckBox_CMLogging_Click(sender As Object, e As EventArgs)
+    Private Sub CheckBox_CMLogging_Click(sender As Object, e As EventArgs) Handles CheckBox_CMLogging.Click
         My.Settings.CM_Logging = CheckBox_CMLogging.Checked
     End Sub
 
-    Private Sub RadioButton_CM_SH2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton_CM_SH2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_CM_SH2.CheckedChanged
 
     End Sub
 
@@ -408,12 +408,12 @@ Partial Public Class Frm_Einstellungen
 
     End Sub
 
-    Private Sub Button_Archivieren_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Archivieren_Click(sender As Object, e As EventArgs) Handles Button_Archivieren.Click
         Dim testvar As String = InputBox("Geben Sie als Sicherheitsbestätigung den Code '124578' ein!", "Sicherheitsabfrage")
         If testvar <> "124578" Then Exit Sub
     End Sub
 
-    Private Sub Button_KassenID_D_Speichern_Click(sender As Object, e As EventArgs)
+    Private Sub Button_KassenID_D_Speichern_Click(sender As Object, e As EventArgs) Handles Button_KassenID_D_Speichern.Click
         ' Both parts of the cash-register ID are required. They are saved to disk at once, and the
         ' boxes are then locked for the rest of the session.
         If TextBox_KassennummerTT.Text = "" Then Exit Sub
@@ -426,7 +426,7 @@ Partial Public Class Frm_Einstellungen
         Label_KassenIDDE.Text = "Kassen-ID: " & My.Settings.EFSTAD_KassennummerTL & "/" & My.Settings.EFSTAD_KassennummerTT
     End Sub
 
-    Private Sub Button_EFSTAD_Test_Click(sender As Object, e As EventArgs)
+    Private Sub Button_EFSTAD_Test_Click(sender As Object, e As EventArgs) Handles Button_EFSTAD_Test.Click
 
 
         ' The test runs only with both IDs set, EFSTA active and EFSTA_Land equal to 2.
@@ -461,7 +461,7 @@ Partial Public Class Frm_Einstellungen
         Next
     End Sub
 
-    Private Sub Button_Finanzexport_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Finanzexport_Click(sender As Object, e As EventArgs) Handles Button_Finanzexport.Click, Button_FinanzexportD.Click
         Frm_Hauptform.Finanzexport()
     End Sub
 

@@ -64,7 +64,7 @@ Module Mdl_APP
             If Zimmer(z).IstLabel Then Continue For
             Dim Kategorie As String = If(Zimmer(z).KategorieId >= 0 And Zimmer(z).KategorieId <= MaxKategorien, Kategorien(Zimmer(z).KategorieId).Bezeichnung, "")
             Csv.AppendLine(String.Join(";", z, Feld(Zimmer(z).Bezeichnung), Feld(Kategorie), Zimmer(z).ReinigungsStatus,
-                                       Feld(ZimmerReinigungsstatus(Zimmer(z).ReinigungsStatus).Bezeichnung), Zimmer(z).ReinigungsDatum.ToString("dd.MM.yyyy HH:mm:ss")))
+                                       Feld(ZimmerReinigungsstatus(Zimmer(z).ReinigungsStatus).Bezeichnung), If(Zimmer(z).ReinigungsDatum = Nothing, "", Zimmer(z).ReinigungsDatum.ToString("dd.MM.yyyy HH:mm:ss"))))
         Next
 
         Csv.AppendLine("#BUCHUNGEN")

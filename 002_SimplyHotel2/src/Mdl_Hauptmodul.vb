@@ -895,8 +895,8 @@ Module Mdl_Hauptmodul
             ZimmerReinigungsstatus(3).Farbe = Color.Blue
             ' Farbe wird bei Funktion Zimmerauslastung angezeigt - zimmer als unvermietbar gemeldet
 
-            If Not IO.Directory.Exists(IO.Path.Combine(SH2_Datenordner, "PDF")) Then
-                IO.Directory.CreateDirectory(IO.Path.Combine(SH2_Datenordner, "PDF"))
+            If Not IO.Directory.Exists(IO.Path.Combine(SH2_Datenordner, "pdf")) Then
+                IO.Directory.CreateDirectory(IO.Path.Combine(SH2_Datenordner, "pdf"))
             End If
 
             If Not IO.Directory.Exists(IO.Path.Combine(SH2_Datenordner, "LOG")) Then

@@ -13,6 +13,8 @@ Module Mdl_Hosts
         Directory.CreateDirectory(Datenordner)
         Console.WriteLine("Daten: " & Datenordner)
         Starte("http://127.0.0.1:5618/", AddressOf EFSTA)
+        Starte("http://127.0.0.1:5620/", AddressOf ChannelManager)
+        Starte("http://127.0.0.1:5621/", AddressOf APP)
     End Sub
 
     ' Each service gets its own listener thread; the service Sub answers one request.
