@@ -279,10 +279,10 @@ Partial Public Class Frm_Berichte
 
                 V.PenSize = 0.01
                 V.PenColor = Color.Black
+                ' Each call overwrites ReservierungenDetails(1) for this reservation; the meal
+                ' plan below reads it too.
+                LadeReservierungsNurDetails(Reservierungen(p).reservierungsnummer)
                 If CheckBox_Personenanzahl.Checked = True Then
-                    ' Details are loaded only when head counts are requested, and each call
-                    ' overwrites ReservierungenDetails(1) for this reservation.
-                    LadeReservierungsNurDetails(Reservierungen(p).reservierungsnummer)
                     PersonenEBAnreise = PersonenEBAnreise + ReservierungenDetails(1).Erwachsene
                     PersonenKinderAnreise = PersonenKinderAnreise + ReservierungenDetails(1).Kinder
                     If ProgressBar1.Value < ProgressBar1.Maximum Then
@@ -408,8 +408,8 @@ Partial Public Class Frm_Berichte
 
                 V.PenSize = 0.01
                 V.PenColor = Color.Black
+                LadeReservierungsNurDetails(Reservierungen(p).reservierungsnummer)
                 If CheckBox_Personenanzahl.Checked = True Then
-                    LadeReservierungsNurDetails(Reservierungen(p).reservierungsnummer)
                     PersonenEBAreise = PersonenEBAreise + ReservierungenDetails(1).Erwachsene
                     PersonenKinderAreise = PersonenKinderAreise + ReservierungenDetails(1).Kinder
                     If ProgressBar1.Value < ProgressBar1.Maximum Then
@@ -516,8 +516,8 @@ Partial Public Class Frm_Berichte
 
                 V.PenSize = 0.01
                 V.PenColor = Color.Black
+                LadeReservierungsNurDetails(Reservierungen(p).reservierungsnummer)
                 If CheckBox_Personenanzahl.Checked = True Then
-                    LadeReservierungsNurDetails(Reservierungen(p).reservierungsnummer)
                     PersonenEB = PersonenEB + ReservierungenDetails(1).Erwachsene
                     PersonenKinder = PersonenKinder + ReservierungenDetails(1).Kinder
 

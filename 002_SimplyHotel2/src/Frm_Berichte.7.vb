@@ -3,6 +3,7 @@ Partial Public Class Frm_Berichte
 
     Private Sub Frm_Berichte_Load(sender As Object, e As EventArgs) Handles Me.Load
         ClientSize = New Size(Panel_BerichteTitel.Width - 2, ClientSize.Height)
+        ComboBox_Ausgabe.Text = My.Settings.AusgabeMedium
 
         TextBox_TSGemeinde.Text = My.Settings.TSKennnummer
         TextBox_TS_Art.Text = My.Settings.TSArt

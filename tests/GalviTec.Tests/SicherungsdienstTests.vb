@@ -11,6 +11,7 @@ Public Class SicherungsdienstTests
     Private ReadOnly Schliesser As New Timer With {.Interval = 200}
     Private ReadOnly DialogTitel As New List(Of String)
     Private Antwort As String = "Yes"
+    Private ReadOnly Kopien As New List(Of Process)
 
     Shared Sub New()
         ' The testhost's own settings file, away from the user's and from other test runs.
@@ -44,6 +45,10 @@ Public Class SicherungsdienstTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Schliesser.Dispose()
+        For Each Kopie In Kopien.Where(Function(k) Not k.HasExited)
+            Kopie.Kill()
+            Kopie.WaitForExit()
+        Next
         F.Dispose()
         Directory.Delete(Wurzel, True)
     End Sub
@@ -74,8 +79,8 @@ Public Class SicherungsdienstTests
                           Dim Info As New ProcessStartInfo(Process.GetCurrentProcess.MainModule.FileName, """" & Exe & """") With {.UseShellExecute = False, .WorkingDirectory = Wurzel}
                           Info.EnvironmentVariables("XDG_DATA_HOME") = Xdg
                           Info.EnvironmentVariables("LANG") = "de_DE.UTF-8"
-                          Info.EnvironmentVariables("MONO_IOMAP") = "all"
-                          Return Process.Start(Info)
+                          Kopien.Add(Process.Start(Info))
+                          Return Kopien.Last
                       End Function
         Dim Warten = Function(Bedingung As Func(Of Boolean)) As Boolean
                          Dim Bis = Now.AddSeconds(40)
@@ -85,21 +90,17 @@ Public Class SicherungsdienstTests
                          Return Bedingung()
                      End Function
         Dim Konfig = Function() Directory.GetFiles(Xdg, "user.config", SearchOption.AllDirectories).FirstOrDefault
+        ' First start without settings: the program folder becomes the source, the defaults are saved with it.
         Dim Erste = Starten()
-        Try
-            ' First start without settings: the program folder becomes the source, the defaults are saved with it.
-            Assert.True(Warten(Function() Directory.Exists(Xdg) AndAlso Konfig() IsNot Nothing))
-            Threading.Thread.Sleep(1000)
-            Dim Text = File.ReadAllText(Konfig())
-            Assert.Contains("<value>" & Path.GetDirectoryName(Exe) & "</value>", Text)
-            Assert.Contains("<value>20:00</value>", Text)
-            Dim Zweite = Starten()
-            Assert.True(Zweite.WaitForExit(30000))
-            Assert.False(Erste.HasExited)
-        Finally
-            Erste.Kill()
-            Erste.WaitForExit()
-        End Try
+        Assert.True(Warten(Function() Directory.Exists(Xdg) AndAlso Konfig() IsNot Nothing))
+        Threading.Thread.Sleep(1000)
+        Dim Text = File.ReadAllText(Konfig())
+        Assert.Contains("<value>" & Path.GetDirectoryName(Exe) & "</value>", Text)
+        Assert.Contains("<value>20:00</value>", Text)
+        Assert.True(Starten().WaitForExit(30000))
+        Assert.False(Erste.HasExited)
+        Erste.Kill()
+        Erste.WaitForExit()
         ' "beim Start" chosen: the start-up backup writes the zip.
         Dim Neu = File.ReadAllText(Konfig())
         For Each Wert In {({"FlexX_Datenverzeichnis", Quelle}), ({"BackupOrdner", Ziel}), ({"BackupArt", "2"})}
@@ -107,16 +108,12 @@ Public Class SicherungsdienstTests
         Next
         File.WriteAllText(Konfig(), Neu)
         Dim Dritte = Starten()
-        Try
-            Assert.True(Warten(Function() Directory.GetFiles(Ziel, "FlexX_Sicherung_*.zip").Any))
-            ' Gone to the tray, the program idles (user and system time from /proc, in 1/100 s).
-            Dim Rechenzeit = Function() File.ReadAllText("/proc/" & Dritte.Id & "/stat").Split(" "c).Skip(13).Take(2).Sum(Function(x) CLng(x))
-            Dim Vorher = Rechenzeit()
-            Threading.Thread.Sleep(2000)
-            Assert.InRange(Rechenzeit() - Vorher, 0, 100)
-        Finally
-            Dritte.Kill()
-        End Try
+        Assert.True(Warten(Function() Directory.GetFiles(Ziel, "FlexX_Sicherung_*.zip").Any))
+        ' Gone to the tray, the program idles (user and system time from /proc, in 1/100 s).
+        Dim Rechenzeit = Function() File.ReadAllText("/proc/" & Dritte.Id & "/stat").Split(" "c).Skip(13).Take(2).Sum(Function(x) CLng(x))
+        Dim Vorher = Rechenzeit()
+        Threading.Thread.Sleep(2000)
+        Assert.InRange(Rechenzeit() - Vorher, 0, 100)
     End Sub
 
     <Fact>
