@@ -638,7 +638,7 @@ Partial Public Class Frm_Berichte
             .GUITheme = GUITheme.Whidbey
 
             .PenSize = 0
-            .TextAlignment = TextAlignment.Left
+            If Rechnungsformular(1).Kopfzentrieren Then .TextAlignment = TextAlignment.Center Else .TextAlignment = TextAlignment.Left
             .SetFont("Arial", 12)
             .TextBold = True
             .WriteBox(2, Ypos, 19.5, VpeControl.VFREE, Rechnungsformular(1).Kopfzeile1 & "")

@@ -208,7 +208,8 @@ Partial Public Class Frm_Hauptform
 
         Dim Textformat As New StringFormat With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
         For i = 1 To AnzahlAktuellerButtons
-            If Koordinaten(i).Breite = 0 Then Continue For
+            ' Ein Dialog (Berichte, Gruppenliste) kann Reservierungen() neu geladen haben
+            If Koordinaten(i).Breite = 0 OrElse Koordinaten(i).Reservierung <> Reservierungen(i).reservierungsnummer Then Continue For
             Dim Balken As New Rectangle(Koordinaten(i).Links, Koordinaten(i).Oben, Koordinaten(i).Breite, Koordinaten(i).Hoehe)
             If Not Balken.IntersectsWith(e.ClipRectangle) Then Continue For
             Dim Status As Integer = Reservierungen(i).status
@@ -586,12 +587,14 @@ Partial Public Class Frm_Hauptform
 
     Private Sub Berichte_Click(sender As Object, e As EventArgs) Handles Button_Berichte.Click, ToolStripMenuItem16.Click
         Frm_Berichte.ShowDialog()
+        LadeBuchungenUndRefresh()
     End Sub
 
     Private Sub ZBerichttäglichToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ZBerichttäglichToolStripMenuItem.Click
         GleichZBericht = True
         Frm_Berichte.ShowDialog()
         GleichZBericht = False
+        LadeBuchungenUndRefresh()
     End Sub
 
     Private Sub NullbelegErstellenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NullbelegErstellenToolStripMenuItem.Click

@@ -79,7 +79,7 @@ Public Class Frm_Zahlung
             Label_BuchungTitel.Text = "Zahlung für Buchung " & AktuelleReservierungInBearbeitung & " eingeben"
             Label_BuchungUnterTitel.Text = "gesamt: " & FormatNumber(Gesamt_Preis, 2) & " | bezahlt " & FormatNumber(Gesamt_Zahlungen, 2) & " | offen " & FormatNumber(Gesamt_Preis - Gesamt_Zahlungen, 2)
             TextBox_NochOffen.Text = FormatNumber(Gesamt_Preis - Gesamt_Zahlungen, 2)
-            NumericUpDown_Zahlbetrag.Value = CDec(Gesamt_Preis_Selected - Gesamt_Zahlungen)
+            NumericUpDown_Zahlbetrag.Value = CDec(If(Gesamt_Preis_Selected - Gesamt_Zahlungen > 0, Gesamt_Preis_Selected - Gesamt_Zahlungen, Gesamt_Preis - Gesamt_Zahlungen))
             Label_Teilrechnungssumme.Text = "Summe aktuelle Teilrechnung: " & FormatNumber(Gesamt_Preis_Selected, 2)
             TextBox_Zahlungsgrund.Visible = False
             TextBox_Zahlungsgrund.Text = ""
@@ -305,7 +305,7 @@ Public Class Frm_Zahlung
         End If
 
 
-        If Gesamt_Preis - Gesamt_Zahlungen = 0 And AktuelleReservierungInBearbeitung <> "" Then Me.Close()
+        If Math.Round(Gesamt_Preis - Gesamt_Zahlungen, 2) = 0 And AktuelleReservierungInBearbeitung <> "" Then Me.Close()
 
 
         TextBox_Zahlungsgrund.Text = ""

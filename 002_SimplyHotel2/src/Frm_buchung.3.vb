@@ -394,7 +394,7 @@ Partial Public Class Frm_buchung
 
         ' The button is struck through only when the open amount is exactly 0. Overpaid bookings
         ' keep the regular font.
-        If Gesamt_Preis - Gesamt_Zahlungen = 0 Then
+        If Math.Round(Gesamt_Preis - Gesamt_Zahlungen, 2) = 0 Then
             Button_Zahlungeingeben.Font = New Font(Button_Zahlungeingeben.Font.Name, Button_Zahlungeingeben.Font.Size, FontStyle.Strikeout)
         Else
             Button_Zahlungeingeben.Font = New Font(Button_Zahlungeingeben.Font.Name, Button_Zahlungeingeben.Font.Size, FontStyle.Regular)

@@ -24,6 +24,7 @@ Partial Public Class Frm_buchung
             Rechnung(1).Reservierungsnummer = AktuelleReservierungInBearbeitung
             Rechnung(1).Rechnungsdatum = Now
             Rechnung(1).IndividuellerText = TextBox_IndividuellerRechnungstext.Text
+            If ReservierungenDetails(1).rechnungsadresse <> "" Then Call LadeGastDatenEinzeln(ReservierungenDetails(1).rechnungsadresse, 2)
             Rechnung(1).Email_Rechnung = AktuellerGast(2).email
             Rechnung(1).Telefon_Rechnung = AktuellerGast(2).telefon
             Rechnung(1).Bearbeiter = Benutzer(AktuellerBenutzer).Name
@@ -31,7 +32,6 @@ Partial Public Class Frm_buchung
             Rechnung(1).Formular = ComboBox_Formular.Text
             Rechnung(1).Kundennummer_Gast = ReservierungenDetails(1).gastadresse
             Rechnung(1).Kundennummer_Rechnung = ReservierungenDetails(1).rechnungsadresse
-            If ReservierungenDetails(1).rechnungsadresse <> "" Then Call LadeGastDatenEinzeln(ReservierungenDetails(1).rechnungsadresse, 2)
 
             Rechnung(1).AdressFeldRechnung_Memo = ""
             If AktuellerGast(2).firma <> "" Then Rechnung(1).AdressFeldRechnung_Memo &= AktuellerGast(2).firma & vbNewLine

@@ -54,7 +54,7 @@ Partial Public Class Frm_buchung
             ComboBox_Zimmerpreisgestaltung.SelectedIndex = If(.Zimmerpreisgestaltung <= 2, .Zimmerpreisgestaltung, 2)
             NumericUpDown_DepositBetrag.Value = CDec(.Deposit)
             TextBox_Gruppenreservierungsnummer.Text = .gruppenreservierungsnummer
-            ComboBox_Rechnungsnachdruck.Text = ""
+            BeendeNachdruck()
             TextBox_IndividuellerRechnungstext.Text = ""
             Label_Buchungsinformationen.Visible = False
             AusgewaehltePosition = 0
@@ -229,18 +229,14 @@ Partial Public Class Frm_buchung
             .Visible = True
         End With
         If ComboBox_Formular.Items.Count = 0 Then
-            For i = 1 To 4
-                If Auftragsarten(i).Bezeichnung <> "" Then ComboBox_Formular.Items.Add(Auftragsarten(i).Bezeichnung)
+            For i = 1 To UBound(Auftragsarten)
+                If Auftragsarten(i).Bezeichnung <> "" And Auftragsarten(i).aktiv Then ComboBox_Formular.Items.Add(Auftragsarten(i).Bezeichnung)
             Next
         End If
+        BeendeNachdruck()
         If My.Settings.AusgabeMedium <> "" Then ComboBox_Ausgabe.Text = My.Settings.AusgabeMedium
-        ComboBox_Rechnungsnachdruck.Items.Clear()
-        For a = 0 To 99
-            If RechnungenZurBuchung(a).Rechnungsnummer <> "" Then
-                ComboBox_Rechnungsnachdruck.Items.Add(RechnungenZurBuchung(a).Formular & " " & RechnungenZurBuchung(a).Rechnungsnummer & " vom " & CDate(RechnungenZurBuchung(a).Datum).ToShortDateString & " (" & FormatNumber(RechnungenZurBuchung(a).Betrag, 2) & ")")
-            End If
-        Next
-        ZeigeRechnung("")
+        FuelleRechnungsnachdruck()
+        ComboBox_Formular_SelectedIndexChanged(sender, e)
     End Sub
 
     '-----   Grunddaten   --------------------------------------------------------------

@@ -191,7 +191,7 @@ Module mdl_Email
                 .CheckBox_Anlage1.Checked = True
                 GlobalMessage = ""
                 If My.Settings.EmailAnlage2 <> "" Then
-                    .CheckBox_Anlage2.Checked = False
+                    .CheckBox_Anlage2.Checked = True
                 Else
                     .CheckBox_Anlage2.Checked = False
                 End If

@@ -12,7 +12,7 @@ Module mdl_EFSTA
     Public EFSTA_STATE_RNcloud As String
     Public EFSTA_STATE_RN As String
     Public EFSTA_STATE_Company As String
-    Public EFSTA_STATE_Country As String
+    Public EFSTA_STATE_Country As String = ""
     Public EFSTA_NichtGefunden As Boolean = False
     Public EFSTA_Rechnungsnummer As String = ""
     Public EFSTA_TRAC_ResultRC As String = ""
@@ -70,7 +70,6 @@ Module mdl_EFSTA
                 If InStr(EFSTA_Response, "Sicherheitseinrichtung ausgefallen") <> 0 Then
                     EFSTA_TRAC_Label = "Sicherheitseinrichtung ausgefallen"
                     EFSTA_TRAC_Warning = "ER000: Signaturkarte nicht erreichbar"
-                    My.Settings.EFSTA_STATE_AnzahlAusgefallen += 1
                 End If
 
                 ' This read replaces whatever Warning was set above with the register's own
@@ -370,6 +369,8 @@ Module mdl_EFSTA
         ' There is no Try here; a connection failure propagates to the caller.
         WebRequest = System.Net.WebRequest.Create("http://" & My.Settings.EFSTA_IP & ":5618/shutdown")
         WebRequest.Method = "POST"
+        ' Mono sends no Content-Length for an empty POST unless it is set, and is answered 411.
+        WebRequest.ContentLength = 0
         WebResponse = WebRequest.GetResponse
         WebResponse.Close()
     End Sub

@@ -24,7 +24,7 @@ Public Class OutlookMailItem
             Adressen(nachricht.To, [To])
             Adressen(nachricht.CC, CC)
             Adressen(nachricht.Bcc, BCC)
-            If BCC.Trim() <> "" Then nachricht.Headers.Add("Bcc", BCC)
+            If If(BCC, "").Trim() <> "" Then nachricht.Headers.Add("Bcc", BCC)
             nachricht.Headers.Add("X-Unsent", "1")
             nachricht.Subject = Subject
             nachricht.SubjectEncoding = System.Text.Encoding.UTF8
@@ -41,7 +41,7 @@ Public Class OutlookMailItem
     End Sub
 
     Private Shared Sub Adressen(ByVal liste As System.Net.Mail.MailAddressCollection, ByVal text As String)
-        For Each adresse In text.Split(";"c, ","c)
+        For Each adresse In If(text, "").Split(";"c, ","c)
             If adresse.Trim() <> "" Then liste.Add(adresse.Trim())
         Next
     End Sub

@@ -1,5 +1,6 @@
 ' Stand-in for the servers Simply Hotel 2 talks to, served on 127.0.0.1 only:
-' the EFSTA fiscal register service (EFR, port 5618). One Sub per service, started in Main.
+' the EFSTA fiscal register service (EFR, port 5618), the channel manager's OTA endpoint (5620, Ota.vb) and the
+' housekeeping APP exchange (5621, App.vb). One Sub per service, started in Main.
 ' Start: mono Hosts.exe [data folder, default ./hostsdata] [country AT|DE, default from <data>/efsta/cfg.xml or AT]
 
 Module Mdl_Hosts
@@ -58,8 +59,10 @@ Module Mdl_Hosts
 #Region "EFSTA"
 
     ' Layout of <data>/efsta: cfg.xml (POST /cfg), schluessel.bin (signing key, TSE serial = its
-    ' SHA-256), SQ.txt + letzte_signatur.txt (signature counter and chain), and per register
-    ' (TT, or TL_TT) a folder with TID.txt, TN.txt, ZI.txt, offen/<TID>.txt and journal.txt.
+    ' SHA-256), SQ.txt + letzte_signatur.txt (signature counter and chain), neustart.log (POST
+    ' /shutdown), and per register (TT, or TL_TT) a folder with TID.txt, TN.txt, ZI.txt,
+    ' offen/<TID>.txt and journal.txt. While a file "ausgefallen" lies in <data>/efsta, the signature
+    ' device counts as failed: receipts are recorded but not signed.
     Private Sub EFSTA(ByVal ctx As HttpListenerContext)
         Dim anfrage = ctx.Request
         Dim efr = Path.Combine(Datenordner, "efsta")
@@ -92,6 +95,7 @@ Module Mdl_Hosts
                 Antworte(ctx, 200, xml, Konfiguration().ToString())
             Case "POST /shutdown"
                 Console.WriteLine("EFR-Neustart angefordert (alle Daten liegen auf der Platte)")
+                File.AppendAllText(Path.Combine(efr, "neustart.log"), Date.Now.ToString("yyyy-MM-ddTHH:mm:ss", Inv) & vbLf)
                 Antworte(ctx, 200, "text/plain", "OK")
             Case "GET /control/export", "GET /control/exportdsfinvk", "GET /backup"
                 If kasse = "" OrElse Not Directory.Exists(kassenordner) Then
@@ -156,10 +160,16 @@ Module Mdl_Hosts
         Dim kette = Path.Combine(efr, "letzte_signatur.txt")
         Dim vorige = If(File.Exists(kette), File.ReadAllText(kette), "")
         Dim signatur As String
-        Using hmac As New Security.Cryptography.HMACSHA256(Schluessel())
-            signatur = Convert.ToBase64String(hmac.ComputeHash(System.Text.Encoding.UTF8.GetBytes(String.Join("|", vorige, kasse, tid, sq, start, jetzt, tra.ToString(SaveOptions.DisableFormatting)))))
-        End Using
-        File.WriteAllText(kette, signatur)
+        Dim ausgefallen = File.Exists(Path.Combine(efr, "ausgefallen"))
+        If ausgefallen Then
+            ' As the RKSV prints it: the signature field carries the failure text in Base64.
+            signatur = Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(Ausfalltext))
+        Else
+            Using hmac As New Security.Cryptography.HMACSHA256(Schluessel())
+                signatur = Convert.ToBase64String(hmac.ComputeHash(System.Text.Encoding.UTF8.GetBytes(String.Join("|", vorige, kasse, tid, sq, start, jetzt, tra.ToString(SaveOptions.DisableFormatting)))))
+            End Using
+            File.WriteAllText(kette, signatur)
+        End If
 
         Dim fis As New XElement("Fis", New XAttribute("TID", tid))
         Dim code As String
@@ -172,15 +182,19 @@ Module Mdl_Hosts
         Else
             code = String.Join("_", "", "R1-AT0", kasse, esr.@TN, esr.@D, esr.@T, TSESeriennummer().Substring(0, 16), signatur)
             fis.Add(New XElement("Code", code), New XElement("D", jetzt))
+            If ausgefallen Then fis.Add(New XElement("Tag", Ausfalltext))
         End If
 
-        Dim antwort As New XElement("TraC", New XAttribute("SQ", sq), New XElement("ESR", New XAttribute("TN", tn)),
-                                    New XElement("Result", New XAttribute("RC", "OK")), fis)
+        Dim ergebnis As New XElement("Result", New XAttribute("RC", "OK"))
+        If ausgefallen Then ergebnis.Add(New XElement("Warning", Ausfalltext))
+        Dim antwort As New XElement("TraC", New XAttribute("SQ", sq), New XElement("ESR", New XAttribute("TN", tn)), ergebnis, fis)
         If esr.@NFS = "Z" Then antwort.Add(New XElement("ZI", Weiter(Path.Combine(ordner, "ZI.txt"))))
         File.AppendAllText(Path.Combine(ordner, "journal.txt"),
                            String.Join(vbTab, jetzt, tn, tid, sq, esr.@NFS, If(esr.@TN <> "", esr.@TN, esr.@DN), esr.@T, start, signatur, code) & vbLf)
         Return antwort.ToString()
     End Function
+
+    Private Const Ausfalltext As String = "Sicherheitseinrichtung ausgefallen"
 
     Private Function Fehler(ByVal text As String) As String
         Return New XElement("TraC", New XElement("Result", New XAttribute("RC", "ERROR"),

@@ -126,7 +126,9 @@ Namespace Limilabs.Client.SMTP
         End Sub
 
         Public Function SendMessage(ByVal email As Limilabs.Mail.IMail) As ISendMessageResult
-            Client.Send(DirectCast(email, Limilabs.Mail.ErstellteMail).Nachricht)
+            Using nachricht = DirectCast(email, Limilabs.Mail.ErstellteMail).Nachricht
+                Client.Send(nachricht)
+            End Using
             Return New SendeErgebnis()
         End Function
 

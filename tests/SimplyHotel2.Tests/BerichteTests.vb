@@ -14,6 +14,8 @@ Public Class BerichteTests
         ErstelleDatenbank(Datei("reservierungen.sh2"), ReservierungenStructure, "reservierungen")
         ErstelleDatenbank(Datei("reservierungendetails.sh2"), ReservierungenDetailsStructure, "reservierungendetails")
 
+        ' Ein anderer Test kann ein Fenster samt dem gemeinsamen VPEReport geschlossen haben.
+        If VPEReport.IsDisposed Then VPEReport = New IDEALSoftware.VpeProfessional.VpeControl
         DemoModus = False
         LetzteZBerichtsNummer = 0
         Firmendaten(1).Einsatzland = "Österreich"

@@ -1,0 +1,11 @@
+Partial Public Class Frm_Hauptform
+
+    ''' <summary>Zahlbelege: Frm_Zahlung in its cash mode, without a booking.</summary>
+    Private Sub ToolStripMenuItem13_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem13.Click
+        AktuelleReservierungInBearbeitung = ""
+        LadeZahlungen("", 0)
+        Zahlbelegdrucken = True
+        Frm_Zahlung.ShowDialog()
+    End Sub
+
+End Class
