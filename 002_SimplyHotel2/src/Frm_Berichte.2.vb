@@ -184,9 +184,9 @@ Partial Public Class Frm_Berichte
                 ' the fiscal box is unticked. Raising Value above Maximum throws
                 ' ArgumentOutOfRangeException.
                 ProgressBar1.Value += 1
-                ' The fiscal block is printed only for country AT or DE, in any case. UCase
-                ' reads the unset country (EFSTA never asked) as empty.
-                If UCase(EFSTA_STATE_Country) = "AT" Or UCase(EFSTA_STATE_Country) = "DE" Then
+                ' The fiscal block is printed only for country AT or DE. ToUpper makes the
+                ' comparison ignore case.
+                If EFSTA_STATE_Country.ToUpper = "AT" Or EFSTA_STATE_Country.ToUpper = "DE" Then
                     .PenSize = 0
                     .SetFont("Arial", 10)
                     .TextBold = True

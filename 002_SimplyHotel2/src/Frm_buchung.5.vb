@@ -706,7 +706,7 @@ Partial Public Class Frm_buchung
         Dim Buchung As ResDetails_struct = ReservierungenDetails(1)
         Dim Alle() As Res_struct = CType(Reservierungen.Clone(), Res_struct())
         Dim AlleGeladen As Integer = MaxReservierungengeladen
-        LadeBuchungenMitSQLString("SELECT * FROM reservierungen WHERE GruppenReservierungsNummer='" & Replace(Buchung.gruppenreservierungsnummer, "'", "''") & "' ORDER BY Zimmernummer")
+        LadeBuchungenMitSQLString("SELECT * FROM reservierungen WHERE GruppenReservierungsNummer=? ORDER BY Zimmernummer", Buchung.gruppenreservierungsnummer)
         If MaxReservierungengeladen > 0 Then
             LadeReservierungsDetails(Reservierungen(1).reservierungsnummer, 0, Date.MinValue, Date.MinValue)
             ErstelleGruppenListe()

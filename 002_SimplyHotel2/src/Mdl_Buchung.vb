@@ -1,4 +1,3 @@
-Option Strict Off
 Module Mdl_Buchung
 
     ''' <summary>

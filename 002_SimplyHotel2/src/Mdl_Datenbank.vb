@@ -2341,7 +2341,7 @@ Module Mdl_Datenbank
     ''' <summary>
     ''' An empty query shows a message and leaves Reservierungen as it was.
     ''' </summary>
-    Sub LadeBuchungenMitSQLString(sql As String)
+    Sub LadeBuchungenMitSQLString(sql As String, ParamArray Werte() As Object)
         If sql = "" Then
             MsgBox("Keine Abfrage definiert")
             Exit Sub
@@ -2355,6 +2355,9 @@ Module Mdl_Datenbank
         ' The caller's SQL must read from reservierungen and return every column read below. No
         ' TOP is added, so the result must fit into MaxReservierungen slots.
         objDbcommand.CommandText = sql
+        For Each Wert In Werte
+            objDbcommand.Parameters.AddWithValue("?", Wert)
+        Next
         objDBConn.Open()
         Dim objDBReader = objDbcommand.ExecuteReader()
         MaxReservierungengeladen = 0

@@ -63,10 +63,6 @@ Module Mdl_Stammdaten
         LadeStammdaten("marketingcodes", MarketingCodes)
     End Sub
 
-    Sub SpeichereMarketingCodes()
-        SpeichereStammdaten("marketingcodes", MarketingCodes)
-    End Sub
-
     ''' <summary>
     ''' First start: creates stammdaten.sh2 with a small demo hotel in Austria.
     ''' </summary>

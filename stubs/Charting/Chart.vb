@@ -1,11 +1,6 @@
 ' Stand-in for System.Windows.Forms.DataVisualization.Charting (Mono's assembly throws NotImplementedException):
-' the chart keeps its series and points and draws them plainly as bars or lines.
+' the chart keeps its series and points and draws them plainly as bars.
 Namespace System.Windows.Forms.DataVisualization.Charting
-
-    Public Enum SeriesChartType
-        Column
-        Line
-    End Enum
 
     Public Class ChartArea
         Public Property Name As String
@@ -39,7 +34,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property Name As String
         Public Property ChartArea As String
         Public Property Legend As String
-        Public Property ChartType As SeriesChartType
         Public ReadOnly Property Points As New DataPointCollection
     End Class
 
@@ -98,19 +92,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             For si = 0 To Series.Count - 1
                 Dim s = Series(si)
                 Dim farbe = If(PaletteCustomColors IsNot Nothing AndAlso si < PaletteCustomColors.Length, PaletteCustomColors(si), Color.SteelBlue)
-                Dim linie As New List(Of PointF)
-                Using pinsel As New SolidBrush(farbe), stift As New Pen(farbe, 2)
+                Using pinsel As New SolidBrush(farbe)
                     For i = 0 To s.Points.Count - 1
                         Dim h = CSng(Math.Max(0, s.Points(i).YValues(0)) / maxY * r.Height)
-                        If s.ChartType = SeriesChartType.Line Then
-                            linie.Add(New PointF(CSng(r.Left + breite * (i + 0.5)), r.Bottom - h))
-                        Else
-                            Dim b = breite * 0.8 / Series.Count
-                            g.FillRectangle(pinsel, CSng(r.Left + breite * (i + 0.1) + b * si), r.Bottom - h, CSng(b), h)
-                        End If
+                        Dim b = breite * 0.8 / Series.Count
+                        g.FillRectangle(pinsel, CSng(r.Left + breite * (i + 0.1) + b * si), r.Bottom - h, CSng(b), h)
                         If si = 0 Then g.DrawString(s.Points(i).AxisLabel, Font, Brushes.Black, CSng(r.Left + breite * i), r.Bottom + 2)
                     Next
-                    If linie.Count > 1 Then g.DrawLines(stift, linie.ToArray())
                     g.DrawString(s.Name, Font, pinsel, r.Right - 100, r.Top + 14 * si)
                 End Using
             Next

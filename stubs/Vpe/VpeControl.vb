@@ -1,5 +1,5 @@
 ' Stand-in for the VPE report engine (IDEALSoftware.VpeProfessional.VpeControl): keeps the document in cm,
-' paints the current page on Preview, writes a small PDF (Helvetica, WinAnsi) on WriteDoc; no printer here.
+' paints the first page on Preview, writes a small PDF (Helvetica, WinAnsi) on WriteDoc; no printer here.
 Namespace IDEALSoftware.VpeProfessional
 
     ' Enums sit in a module: F2, F3 and F5 import the namespace and VpeControl, whose properties bear the same names.
@@ -58,7 +58,6 @@ Namespace IDEALSoftware.VpeProfessional
         Private Shared ReadOnly BreitenFett As Integer() = Array.ConvertAll("278,333,474,556,556,889,722,278,333,333,389,584,278,333,278,278,556,556,556,556,556,556,556,556,556,556,333,333,584,584,584,611,975,722,722,722,722,667,611,778,722,278,556,722,611,833,722,778,667,778,722,667,611,722,667,944,667,667,611,333,278,333,333,556,278,556,611,556,611,556,333,611,611,278,278,556,278,889,611,611,611,611,389,556,333,611,556,778,556,556,500,389,280,389,333".Split(","c), AddressOf Integer.Parse)
 
         Private Seiten As List(Of List(Of Objekt))
-        Private Seite As Integer
         Private Vorschau As Boolean
         Private Schrift As String = "Arial"
         Private Groesse As Double = 10
@@ -158,7 +157,6 @@ Namespace IDEALSoftware.VpeProfessional
 
         Public Sub OpenDoc()
             Seiten = New List(Of List(Of Objekt)) From {New List(Of Objekt)}
-            Seite = 0
             Vorschau = False
             _nHeight = 0
             Seitenlage = VpeKonstanten.PageOrientation.Portrait
@@ -179,7 +177,6 @@ Namespace IDEALSoftware.VpeProfessional
 
         Public Sub Preview()
             Vorschau = True
-            Seite = 0
             Invalidate()
         End Sub
 
@@ -296,13 +293,6 @@ Namespace IDEALSoftware.VpeProfessional
             End Select
         End Function
 
-        Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
-            MyBase.OnMouseClick(e)
-            If Seiten Is Nothing OrElse Not Vorschau Then Return
-            Seite = (Seite + If(e.Button = MouseButtons.Right, Seiten.Count - 1, 1)) Mod Seiten.Count
-            Invalidate()
-        End Sub
-
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             Dim g = e.Graphics
@@ -313,7 +303,7 @@ Namespace IDEALSoftware.VpeProfessional
             If s <= 0 Then Return
             Dim P = Function(cm As Double) CSng(10 + cm * s)
             g.FillRectangle(Brushes.White, 10, 10, CSng(PageWidth * s), CSng(PageHeight * s))
-            For Each o In Seiten(Seite)
+            For Each o In Seiten(0)
                 Using stift As New Pen(o.StiftFarbe, Math.Max(1, CSng(o.Stift * s)))
                     Select Case o.Art
                         Case "L"c

@@ -169,7 +169,7 @@ Public Class BuchungTests
         F.Button_GruppeBuchen.PerformClick()
         F.Button_Speichern.PerformClick()
 
-        LadeBuchungenMitSQLString("SELECT * FROM reservierungen WHERE GruppenReservierungsnummer='" & Nr & "'")
+        LadeBuchungenMitSQLString("SELECT * FROM reservierungen WHERE GruppenReservierungsnummer=?", Nr)
         Assert.Equal(3, MaxReservierungengeladen)
         Dim Zimmernummern As New HashSet(Of Integer)
         Dim Gruppe() As Res_struct = Reservierungen

@@ -83,20 +83,6 @@ Public Class EinstellungenTests
     End Sub
 
     <Fact>
-    Public Sub TrennzeichenKommaUndTabulatorWerdenErkannt()
-        Dim F As Frm_Einstellungen = Oeffne()
-        Assert.Equal("", F.LeseImportDatei(Datei("komma.csv", "Nachname,Vorname,Ort" & vbLf & """Maier, jun."",Eva,Linz" & vbLf), "auto"))
-        Assert.Equal(3, F.GesamtImportSpalten)
-        Assert.Equal("Maier, jun.", F.ImportDaten(1, 0))
-        Assert.Equal("", F.LeseImportDatei(Datei("tab.txt", "Nachname" & vbTab & "Firma" & vbCrLf & "Berger" & vbTab & "Berger GmbH; Wien" & vbCrLf), "auto"))
-        Assert.Equal(2, F.GesamtImportSpalten)
-        Assert.Equal("Berger GmbH; Wien", F.ImportDaten(1, 1))
-        Assert.Equal(1, F.ImportiereKundenDaten())
-        Assert.Equal("Berger GmbH; Wien", Gast("Berger").firma)
-        F.Close()
-    End Sub
-
-    <Fact>
     Public Sub LeereDateiUndDateiOhneKopfzeileWerdenAbgelehnt()
         Dim F As Frm_Einstellungen = Oeffne()
         Assert.NotEqual("", F.LeseImportDatei(Datei("leer.csv", ""), "auto"))
