@@ -3,6 +3,7 @@ Public Class Frm_Sicherungsdienst
     Public OldDatenPfad As String
     Public CountDown As Int32 = 0
     Public CountDownRegelmaessig As Integer = 0
+    Private Geladen As Boolean
 
     Private Sub Farbverlauf_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
@@ -77,6 +78,10 @@ Public Class Frm_Sicherungsdienst
     End Sub
 
     Private Sub Frm_Sicherungsdienst_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        ' Mono raises Load again each time a change of ShowInTaskbar recreates the window; its work runs once.
+        If Geladen Then Exit Sub
+        Geladen = True
 
         ' End stops the process right away, after the tray icon has been hidden so no stale icon
         ' is left behind.

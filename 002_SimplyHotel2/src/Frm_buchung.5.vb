@@ -393,7 +393,7 @@ Partial Public Class Frm_buchung
         ZeigeLeistungenInDerBuchungListview()
     End Sub
 
-    Private Sub ListView_Leistungen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView_Leistungen.SelectedIndexChanged
+    Private Sub ListView_Leistungen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView_Leistungen.SelectedIndexChanged, ListView_Leistungen.MouseClick
         If ListView_Leistungen.SelectedItems.Count = 0 Then Exit Sub
         Dim Schluessel As String = ListView_Leistungen.SelectedItems(0).Text
         Dim i As Integer = CInt(Schluessel.Substring(1))
@@ -622,7 +622,7 @@ Partial Public Class Frm_buchung
         ZaehleGruppe()
     End Sub
 
-    Private Sub ComboBox_ZimmerKategorieInGruppenRes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_ZimmerKategorieInGruppenRes.SelectedIndexChanged
+    Private Sub ComboBox_ZimmerKategorieInGruppenRes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_ZimmerKategorieInGruppenRes.SelectedIndexChanged, ComboBox_ZimmerKategorieInGruppenRes.KeyUp
         If istInGruppenBuchungsListViewAufbau Then Exit Sub
         Button_SucheFreieZimmer_Click(sender, e)
     End Sub

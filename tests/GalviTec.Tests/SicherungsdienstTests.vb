@@ -251,4 +251,20 @@ Public Class SicherungsdienstTests
         Assert.False(Schliessen.Cancel)
         Assert.Equal(Quelle2, S.BackupOrdner)
     End Sub
+
+    <Fact>
+    Public Sub Tray_WiederherstellenLaedtNichtNochEinmal()
+        S.BackupArt = 6
+        S.BackupInaktivitaetsMinuten = 30
+        F.Show()
+        Application.DoEvents()
+        Assert.True(File.Exists(ZipName("FlexX_Sicherung")))
+        File.Delete(ZipName("FlexX_Sicherung"))
+        F.CountDownRegelmaessig = 5
+        F.SicherungenPlanenToolStripMenuItem.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(FormWindowState.Normal, F.WindowState)
+        Assert.Empty(Directory.GetFiles(Ziel))
+        Assert.Equal(5, F.CountDownRegelmaessig)
+    End Sub
 End Class

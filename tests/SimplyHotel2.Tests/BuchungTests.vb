@@ -182,4 +182,31 @@ Public Class BuchungTests
         Assert.Equal(3, Zimmernummern.Count)
     End Sub
 
+    <Fact>
+    Public Sub KlickAufLeistungUndTasteInKategorieZeigenDieAuswahl()
+        Leistungen(1).Bezeichnung = "Frühstück"
+        Leistungen(1).Preis = 12.5
+        Leistungen(1).Steuersatz = 13
+        Try
+            LadeReservierungsDetails("", 3, #6/10/2030#, #6/12/2030#)
+            Dim F As Frm_buchung = OeffneBuchung()
+            F.Button_Leistungen.PerformClick()
+            F.ListView_Leistungen.Items(0).Selected = True
+            F.TextBox_LeistungenBezeichnung.Text = ""
+            F.NumericUpDown1_LeistungenPreis.Value = 0
+            GetType(Windows.Forms.Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ListView_Leistungen, {New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, 5, 5, 0)})
+            Assert.Equal("Frühstück", F.TextBox_LeistungenBezeichnung.Text)
+            Assert.Equal(12.5D, F.NumericUpDown1_LeistungenPreis.Value)
+
+            F.Button_GruppenBuchung.PerformClick()
+            Dim Vorschlag As Integer = F.ListView_Gruppenvorschlag.Items.Count
+            Assert.True(Vorschlag >= 2)
+            F.ListView_Gruppenvorschlag.Items.Clear()
+            GetType(Windows.Forms.Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ComboBox_ZimmerKategorieInGruppenRes, {New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.Down)})
+            Assert.Equal(Vorschlag, F.ListView_Gruppenvorschlag.Items.Count)
+        Finally
+            Leistungen(1) = New Leistungen_struct
+        End Try
+    End Sub
+
 End Class
