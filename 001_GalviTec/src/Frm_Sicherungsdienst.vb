@@ -14,8 +14,12 @@ Public Class Frm_Sicherungsdienst
         Rect.Height = CType(sender, Control).Height - 1
         ' The gradient ends at twice the width, so only the first half of the blend toward white
         ' is visible. The width and height are reduced by one so the gray border fits inside.
-        e.Graphics.FillRectangle(New Drawing.Drawing2D.LinearGradientBrush(New Point(Rect.X, Rect.Y), New Point(Rect.X + (Rect.Width * 2), Rect.Y), CType(sender, Control).BackColor, Color.White), Rect.X, Rect.Y, Rect.Width, Rect.Height)
-        e.Graphics.DrawRectangle(New Pen(Color.Gray, 1), New Rectangle(Rect.X, Rect.Y, Rect.Width, Rect.Height))
+        Using Verlauf As New Drawing.Drawing2D.LinearGradientBrush(New Point(Rect.X, Rect.Y), New Point(Rect.X + (Rect.Width * 2), Rect.Y), CType(sender, Control).BackColor, Color.White)
+            e.Graphics.FillRectangle(Verlauf, Rect.X, Rect.Y, Rect.Width, Rect.Height)
+        End Using
+        Using Rahmen As New Pen(Color.Gray, 1)
+            e.Graphics.DrawRectangle(Rahmen, New Rectangle(Rect.X, Rect.Y, Rect.Width, Rect.Height))
+        End Using
     End Sub
 
 
@@ -354,11 +358,11 @@ Public Class Frm_Sicherungsdienst
         ' The zip name is the prefix matched here, the machine name and the short date in the
         ' current culture's format. Each source therefore gives one file per day, and a second
         ' source that matches the same prefix writes to the same name.
-        If InStr(LCase(My.Settings.FlexX_Datenverzeichnis), "flexx") Then
-            ZielDatei = "FlexX_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
-
-        ElseIf InStr(LCase(My.Settings.FlexX_Datenverzeichnis), "flexxpro") Then
+        If InStr(LCase(My.Settings.FlexX_Datenverzeichnis), "flexxpro") Then
             ZielDatei = "FlexX_PRO_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
+
+        ElseIf InStr(LCase(My.Settings.FlexX_Datenverzeichnis), "flexx") Then
+            ZielDatei = "FlexX_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
 
         ElseIf InStr(LCase(My.Settings.FlexX_Datenverzeichnis), "easy") Then
             ZielDatei = "HotelEasy_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
@@ -369,6 +373,7 @@ Public Class Frm_Sicherungsdienst
             ZielDatei = "1.Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
         End If
 
+        ZielDatei = ZielDatei.Replace("/", "-")
         NotifyIcon1.BalloonTipText = "Sicherung in " & IO.Path.Combine(My.Settings.BackupOrdner, ZielDatei) & " wird durchgeführt ..."
         ' In .NET Framework, NotifyIcon.Text accepts at most 63 characters and throws above that,
         ' so every tooltip is cut to 63.
@@ -394,15 +399,16 @@ Public Class Frm_Sicherungsdienst
                 IO.Directory.CreateDirectory(QuellOrdner)
             End If
 
+            Try
             Dim AllFiles = IO.Directory.GetFiles(My.Settings.FlexX_Datenverzeichnis, "*.*", IO.SearchOption.AllDirectories)
             Dim File As String = ""
             Dim FileRelative As String = ""
             Dim Dateiname As String = ""
             Dim Pfad As String = ""
             For Each File In AllFiles
-                ' This strips the root plus one separator. With a root stored without a trailing
-                ' backslash, "D:\Daten" and "D:\Daten\sub\a.db" give "sub\a.db".
-                FileRelative = Strings.Right(File, Len(File) - Len(My.Settings.FlexX_Datenverzeichnis) - 1) 'relativen Pfad herausfischen
+                ' This keeps what follows the root, without the separators in between. With the
+                ' root "D:\Daten\" or "D:\Daten", "D:\Daten\sub\a.db" gives "sub\a.db".
+                FileRelative = Strings.Mid(File, Len(My.Settings.FlexX_Datenverzeichnis) + 1).TrimStart("\"c, IO.Path.DirectorySeparatorChar) 'relativen Pfad herausfischen
                 ' These are substring tests on the full path. "\Hand" matches any folder whose
                 ' name begins with Hand, and ".exe" also matches a folder name that contains it.
                 Dim DateiPfad = File.Replace(IO.Path.DirectorySeparatorChar, "\"c)
@@ -422,6 +428,14 @@ Public Class Frm_Sicherungsdienst
 
                 End If
             Next
+            Catch
+                NotifyIcon1.BalloonTipText = "Sicherung fehlgeschlagen!" & vbCrLf & Err.Description
+                NotifyIcon1.Text = Strings.Left(NotifyIcon1.BalloonTipText, 63)
+                NotifyIcon1.ShowBalloonTip(30000)
+                ErrorLog("Sicherung in " & IO.Path.Combine(My.Settings.BackupOrdner, ZielDatei) & " fehlgeschlagen!" & vbCrLf & Err.Description)
+                Enabled = True
+                Exit Sub
+            End Try
 
         Else
             QuellOrdner = My.Settings.FlexX_Datenverzeichnis
@@ -488,11 +502,11 @@ Public Class Frm_Sicherungsdienst
         Enabled = False
 
         Dim ZielDatei As String
-        If InStr(LCase(My.Settings.FlexX_Datenverzeichnis2), "flexx") Then
-            ZielDatei = "FlexX_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
-
-        ElseIf InStr(LCase(My.Settings.FlexX_Datenverzeichnis2), "flexxpro") Then
+        If InStr(LCase(My.Settings.FlexX_Datenverzeichnis2), "flexxpro") Then
             ZielDatei = "FlexX_PRO_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
+
+        ElseIf InStr(LCase(My.Settings.FlexX_Datenverzeichnis2), "flexx") Then
+            ZielDatei = "FlexX_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
 
 
         ElseIf InStr(LCase(My.Settings.FlexX_Datenverzeichnis2), "easy") Then
@@ -504,6 +518,7 @@ Public Class Frm_Sicherungsdienst
             ZielDatei = "1.Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
         End If
 
+        ZielDatei = ZielDatei.Replace("/", "-")
         NotifyIcon1.BalloonTipText = "Sicherung in " & IO.Path.Combine(My.Settings.BackupOrdner, ZielDatei) & " wird durchgeführt ..."
         NotifyIcon1.Text = Strings.Left(NotifyIcon1.BalloonTipText, 63)
         NotifyIcon1.ShowBalloonTip(30000)
@@ -523,13 +538,14 @@ Public Class Frm_Sicherungsdienst
                 IO.Directory.CreateDirectory(QuellOrdner)
             End If
 
+            Try
             Dim AllFiles = IO.Directory.GetFiles(My.Settings.FlexX_Datenverzeichnis2, "*.*", IO.SearchOption.AllDirectories)
             Dim File As String = ""
             Dim FileRelative As String = ""
             Dim Dateiname As String = ""
             Dim Pfad As String = ""
             For Each File In AllFiles
-                FileRelative = Strings.Right(File, Len(File) - Len(My.Settings.FlexX_Datenverzeichnis2) - 1) 'relativen Pfad herausfischen
+                FileRelative = Strings.Mid(File, Len(My.Settings.FlexX_Datenverzeichnis2) + 1).TrimStart("\"c, IO.Path.DirectorySeparatorChar) 'relativen Pfad herausfischen
                 Dim DateiPfad = File.Replace(IO.Path.DirectorySeparatorChar, "\"c)
                 If InStr(DateiPfad, "\Download\") = 0 And InStr(DateiPfad, "\Hand") = 0 And InStr(DateiPfad, "\PDF\") = 0 And InStr(DateiPfad, "\Mobile\") = 0 And InStr(DateiPfad, "\Temp\") = 0 And InStr(DateiPfad, ".exe") = 0 And InStr(DateiPfad, ".ico") = 0 And InStr(DateiPfad, ".tmp") = 0 And InStr(DateiPfad, ".dll") = 0 Then
                     'Dateien kopieren
@@ -545,6 +561,14 @@ Public Class Frm_Sicherungsdienst
 
                 End If
             Next
+            Catch
+                NotifyIcon1.BalloonTipText = "Sicherung fehlgeschlagen!" & vbCrLf & Err.Description
+                NotifyIcon1.Text = Strings.Left(NotifyIcon1.BalloonTipText, 63)
+                NotifyIcon1.ShowBalloonTip(30000)
+                ErrorLog("Sicherung in " & IO.Path.Combine(My.Settings.BackupOrdner, ZielDatei) & " fehlgeschlagen!" & vbCrLf & Err.Description)
+                Enabled = True
+                Exit Sub
+            End Try
 
         Else
             QuellOrdner = My.Settings.FlexX_Datenverzeichnis2
@@ -567,7 +591,7 @@ Public Class Frm_Sicherungsdienst
         End Try
 
 
-        NotifyIcon1.BalloonTipText = "Sicherung in abgeschlossen!"
+        NotifyIcon1.BalloonTipText = "Sicherung in " & IO.Path.Combine(My.Settings.BackupOrdner, ZielDatei) & " abgeschlossen!"
         NotifyIcon1.Text = Strings.Left(NotifyIcon1.BalloonTipText, 63)
         NotifyIcon1.ShowBalloonTip(30000)
         Enabled = True

@@ -201,6 +201,15 @@ Public Class SicherungsdienstTests
     End Sub
 
     <Fact>
+    Public Sub Sichern_DatumMitSchraegstrichenUndQuellpfadMitTrennzeichen()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        S.FlexX_Datenverzeichnis = Quelle & Path.DirectorySeparatorChar
+        F.CheckBox_ausschließen.Checked = True
+        F.SicherungDurchfuehren()
+        Assert.Equal({"Sub/kunde.txt", "daten.db"}, Eintraege(Path.Combine(Ziel, "FlexX_Sicherung_" & Environment.MachineName & "_" & Now.ToShortDateString.Replace("/", "-") & ".zip")))
+    End Sub
+
+    <Fact>
     Public Sub Planen_Timer1SichertWennDerCountdownAbgelaufenIst()
         S.BackupInaktivitaetsMinuten = 15
         F.CheckBox3.Checked = True
