@@ -13,10 +13,10 @@ Public Class Frm_Benutzeranmeldung
     End Sub
 
     Private Sub Btn_SpeichereUserName_Click(sender As Object, e As EventArgs) Handles btn_SpeichereUserName.Click
-        ' Slot 0 of Benutzer is never checked; the first entry matching both name and code becomes
-        ' the current user.
+        ' Slot 0 of Benutzer is never checked; the first non-empty entry matching both name and code
+        ' becomes the current user.
         For i As Integer = 1 To MaxBenutzer
-            If Benutzer(i).Name = ComboBox_Benutzer.Text And Benutzer(i).Code = Textbox_Passwort.Text Then
+            If Benutzer(i).Name <> "" And Benutzer(i).Name = ComboBox_Benutzer.Text And Benutzer(i).Code = Textbox_Passwort.Text Then
                 AktuellerBenutzer = i
                 My.Settings.ZuletztAngemeldeterBenutzer = Benutzer(AktuellerBenutzer).Name
                 Me.Close()

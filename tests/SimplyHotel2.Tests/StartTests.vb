@@ -64,6 +64,9 @@ Public Class StartTests
         LadeBenutzer()
         Dim F As New Frm_Benutzeranmeldung
         F.Show()
+        F.ComboBox_Benutzer.Text = ""
+        F.Textbox_Passwort.Text = ""
+        Assert.Equal("Zugangsdaten falsch", MeldungBeimKlick(Sub() F.btn_SpeichereUserName.PerformClick()))
         F.ComboBox_Benutzer.Text = Benutzer(1).Name
         F.Textbox_Passwort.Text = "999"
         Assert.Equal("Zugangsdaten falsch", MeldungBeimKlick(Sub() F.btn_SpeichereUserName.PerformClick()))
