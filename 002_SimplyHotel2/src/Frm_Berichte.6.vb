@@ -62,7 +62,7 @@ Partial Public Class Frm_Berichte
         Dim StatusCounter(7) As Integer
         Dim verbindung As OleDbConnection
         Dim kommando As OleDbCommand
-        Dim leser As OleDbDataReader
+        Dim leser As OleDbDataReader = Nothing
         Dim SQLBefehl, datei As String
         Dim Aktposition, AktZimmer As Integer
         Dim nd As Boolean
@@ -79,6 +79,7 @@ Partial Public Class Frm_Berichte
         kommando = New OleDbCommand
         kommando.Connection = verbindung
         verbindung.Open()
+        Try
         For Status As Integer = 1 To MaxReservierungengeladen
             'Eine Buchung kann über mehrere Monate liegen: hier wird die gesamte Anzahl errechnet (einmal als Ankunftsstatistik der relevanten Buchungen, die im ausgewählten Monat beginnen, einmal die Nächtigungssummen)
             StatusCounter(Reservierungen(Status).status) += 1
@@ -166,8 +167,17 @@ Partial Public Class Frm_Berichte
                 Application.DoEvents()
             End If
         Next Status
-        verbindung.Close()
-        kommando.Dispose()
+        Catch
+            ProgressBar1.Visible = False
+            Me.Cursor = Cursors.Default
+            Button_TS_Erstellen.Enabled = True
+            Panel_Tourismus.Enabled = True
+            Throw
+        Finally
+            If leser IsNot Nothing Then leser.Close()
+            verbindung.Close()
+            kommando.Dispose()
+        End Try
         'Summe errechnen
         For Aktposition = 1 To MaxBeherbergunggeladen
             If Beherbergung(Aktposition).Laufendenummer = 0 Then Continue For
