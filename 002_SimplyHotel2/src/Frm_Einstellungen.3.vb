@@ -283,6 +283,13 @@ Partial Public Class Frm_Einstellungen
             End If
         Next
 
+        For n = 1 To MaxBenutzer
+            If n <> Index And APPBenutzer(n).Name = Replace(Replace(TextBox_AppRechteName.Text, ";", ","), vbCrLf, " ") Then
+                MessageBox.Show("Dieser Name ist bereits vergeben!", "Name vorhanden", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+        Next
+
         ' Semicolons and line breaks are replaced in the name, so "a;b" is stored as "a,b" and
         ' cannot split a record in the semicolon-separated data.
         APPBenutzer(Index).Name = Replace(Replace(TextBox_AppRechteName.Text, ";", ","), vbCrLf, " ")
@@ -316,7 +323,7 @@ Partial Public Class Frm_Einstellungen
         ComboBox_APPUser.SelectedIndex = APPBenutzer(Index).Berechtigungen
 
         ' Builds the portal query string from the shown login and the selected user's password.
-        Logindaten = "?login=" & Label_AppLogin.Text & "&passwort=" & APPBenutzer(Index).Code
+        Logindaten = "?login=" & Uri.EscapeDataString(Label_AppLogin.Text) & "&passwort=" & Uri.EscapeDataString(APPBenutzer(Index).Code)
     End Sub
 
     Private Sub Button_APPRechteNeu_Click(sender As Object, e As EventArgs) Handles Button_APPRechteNeu.Click

@@ -136,6 +136,13 @@ Public Class EinstellungenTests
         Assert.Equal(1, Anna.Berechtigungen)
         Assert.DoesNotContain(APPBenutzer, Function(B) B.Name = "### Neuer Benutzer ###")
 
+        F.Button_APPRechteNeu.PerformClick()
+        AppZeile(F, "### Neuer Benutzer ###").Selected = True
+        F.TextBox_AppRechteName.Text = "Anna"
+        F.TextBox_AppRechtePasswort.Text = "anders1"
+        Assert.Equal("Name vorhanden", StartTests.MeldungBeimKlick(Sub() F.Button_APPRechteSpeichern.PerformClick()))
+        Assert.Equal("geheim1", APPBenutzer.Single(Function(B) B.Name = "Anna").Code)
+
         AppZeile(F, "Anna").Selected = True
         F.Button_APPRechteLoeschen.PerformClick()
         ReDim APPBenutzer(MaxBenutzer)
