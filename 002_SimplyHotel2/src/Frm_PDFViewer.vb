@@ -50,7 +50,9 @@ Public Class Frm_PDFViewer
 		With e.Graphics()
 			' The gradient runs to twice the form width, so the right edge only gets about halfway
 			' to white; a width of 1263 ends the brush at 2524.
-			.FillRectangle(new LinearGradientBrush(new Point(p_Left, p_Top), New Point(p_Left + p_Breite * 2, p_Top), DirectCast(sender, Control).BackColor, Color.White), p_Left, p_Top, p_Breite, p_Hoehe)
+			Using p_Pinsel As New LinearGradientBrush(new Point(p_Left, p_Top), New Point(p_Left + p_Breite * 2, p_Top), DirectCast(sender, Control).BackColor, Color.White)
+				.FillRectangle(p_Pinsel, p_Left, p_Top, p_Breite, p_Hoehe)
+			End Using
 		End With
 	End Sub
 
