@@ -4,7 +4,9 @@ Public Class Frm_Zahlung
         Dim Aktuellesform As Panel = CType(sender, Panel)
         Aktuellesform.BorderStyle = BorderStyle.None
         Dim rec As New Rectangle(0, 0, Aktuellesform.Width - 1, Aktuellesform.Height - 1)
-        e.Graphics.DrawRectangle(New Pen(Color.FromArgb(224, 224, 224), 1), rec)
+        Using RahmenStift As New Pen(Color.FromArgb(224, 224, 224), 1)
+            e.Graphics.DrawRectangle(RahmenStift, rec)
+        End Using
     End Sub
 
     Private Sub FarbverlaufMitRahmen_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
@@ -12,8 +14,10 @@ Public Class Frm_Zahlung
         Dim Hoehe As Integer = CType(sender, Control).Height - 1
         Dim Ax As Integer = 0
         Dim Ay As Integer = 0
-        e.Graphics.FillRectangle(New System.Drawing.Drawing2D.LinearGradientBrush(New Point(Ax, Ay), New Point(Ax + Breite * 2, Ay), CType(sender, Control).BackColor, Color.White), Ax, Ay, Breite, Hoehe)
-        e.Graphics.DrawRectangle(New Pen(Color.Gray, 1), New Rectangle(Ax, Ay, Breite, Hoehe))
+        Using Verlauf As New System.Drawing.Drawing2D.LinearGradientBrush(New Point(Ax, Ay), New Point(Ax + Breite * 2, Ay), CType(sender, Control).BackColor, Color.White), RahmenStift As New Pen(Color.Gray, 1)
+            e.Graphics.FillRectangle(Verlauf, Ax, Ay, Breite, Hoehe)
+            e.Graphics.DrawRectangle(RahmenStift, New Rectangle(Ax, Ay, Breite, Hoehe))
+        End Using
     End Sub
 
     Private Sub Frm_Zahlung_Load(sender As Object, e As EventArgs) Handles MyBase.Load
