@@ -153,6 +153,7 @@ Module MDL_EFSTADE
             Dim myStreamReader As New IO.StreamReader(responseStream)
             'Alle Zeichen aus dem Stream auslesen
             Dim SendString As String = myStreamReader.ReadToEnd()
+            myStreamReader.Close()
             response.Close()
             Frm_Hauptform.RichTextBox_FiscalLog.Text &= vbCrLf & "RECEIVE: " & vbCrLf & SendString & vbCrLf
             ' A reply containing "TraSC" answers a TraS start request (see EFSTAD_GetNewTID) and
@@ -196,6 +197,7 @@ Module MDL_EFSTADE
 
         Else
             Frm_Hauptform.RichTextBox_FiscalLog.Text &= "ERROR: " & response.StatusCode.ToString() & vbCrLf
+            response.Close()
             MessageBox.Show("Register konnte nicht korrekt angesprochen werden", "EFSTA-Register Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
             EFSTA_D_TRA(1).SQ = ""
             EFSTA_D_TRA(1).TID = ""
@@ -335,10 +337,10 @@ Module MDL_EFSTADE
         SendText = "<Tra><ESR TL='" & My.Settings.EFSTAD_KassennummerTL & "' TT='" & My.Settings.EFSTAD_KassennummerTT & "' NFS='Z' " &
             "TID='" & EFSTAD_GetNewTID() & "' " &
             " TN='" & Znummer.ToString & "' " &
-            "DN='" & BezeichnungDN & "' " &
+            "DN='" & Replace(BezeichnungDN, "'", " ") & "' " &
             "T='" & ZahlMitPunkt(ZSumme) & "' " &
             "Opr='" & AktuellerBenutzer.ToString & "' " &
-            "OprN='" & Benutzer(AktuellerBenutzer).Name & "'/></Tra>"
+            "OprN='" & Replace(Benutzer(AktuellerBenutzer).Name, "'", " ") & "'/></Tra>"
 
         ' The return value is not used. The result is read from EFSTA_D_TRA(1) after this call.
         SendEFSTA_V2_DE(SendText)
@@ -581,6 +583,7 @@ Module MDL_EFSTADE
             Dim responseStream As IO.Stream = response.GetResponseStream()
             Dim myStreamReader As New IO.StreamReader(responseStream)
             Dim SendString As String = myStreamReader.ReadToEnd()
+            myStreamReader.Close()
             response.Close()
             Frm_Hauptform.RichTextBox_FiscalLog.Text &= vbCrLf & "RECEIVE: " & vbCrLf & SendString & vbCrLf
             EFSTAD_GlobalEmpfangsString = SendString
@@ -589,6 +592,7 @@ Module MDL_EFSTADE
 
         Else
             Frm_Hauptform.RichTextBox_FiscalLog.Text &= "ERROR: " & response.StatusCode.ToString() & vbCrLf
+            response.Close()
             MessageBox.Show("Register konnte nicht korrekt angesprochen werden", "EFSTA-Register Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return ""
 
@@ -674,10 +678,10 @@ Module MDL_EFSTADE
                 "TL='" & My.Settings.EFSTAD_KassennummerTL & "' " &
                 "TT='" & My.Settings.EFSTAD_KassennummerTT & "' " &
                 "T='" & ZahlMitPunkt(EFSTA_D_ESR(1).T) & "' " &
-                "DT='" & EFSTA_D_ESR(1).DT & "' " &
-                "DN='" & EFSTA_D_ESR(1).DN & "' " &
+                "DT='" & Replace(EFSTA_D_ESR(1).DT, "'", " ") & "' " &
+                "DN='" & Replace(EFSTA_D_ESR(1).DN, "'", " ") & "' " &
                 "Opr='" & EFSTA_D_ESR(1).Opr.ToString & "' " &
-                "OprN='" & EFSTA_D_ESR(1).OprN & "' " &
+                "OprN='" & Replace(EFSTA_D_ESR(1).OprN, "'", " ") & "' " &
                 "TP='" & EFSTA_D_ESR(1).TP & "'" &
                 ">" & vbCrLf
 
@@ -779,10 +783,10 @@ Module MDL_EFSTADE
                 "TL='" & My.Settings.EFSTAD_KassennummerTL & "' " &
                 "TT='" & My.Settings.EFSTAD_KassennummerTT & "' " &
                 "T='" & ZahlMitPunkt(EFSTA_D_ESR(1).T) & "' " &
-                "DT='" & EFSTA_D_ESR(1).DT & "' " &
-                "DN='" & EFSTA_D_ESR(1).DN & "' " &
+                "DT='" & Replace(EFSTA_D_ESR(1).DT, "'", " ") & "' " &
+                "DN='" & Replace(EFSTA_D_ESR(1).DN, "'", " ") & "' " &
                 "Opr='" & EFSTA_D_ESR(1).Opr.ToString & "' " &
-                "OprN='" & EFSTA_D_ESR(1).OprN & "' " &
+                "OprN='" & Replace(EFSTA_D_ESR(1).OprN, "'", " ") & "' " &
                 "TP='" & EFSTA_D_ESR(1).TP & "'" &
                 ">" & vbCrLf
 

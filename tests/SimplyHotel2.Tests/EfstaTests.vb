@@ -115,6 +115,7 @@ Public Class EfstaTests
     <Fact>
     Public Sub DeutscheZahlungHoltEineTransaktionsnummerUndSigniertSie()
         Land(2)
+        Benutzer(1).Name = "D'Angelo"
         Dim Register As String = "Haus_" & Kasse
         Simply_Hotel_2.My.MyProject.Forms.Frm_Hauptform.RichTextBox_FiscalLog.Text = ""
         Dim Meldungen As New List(Of String)
