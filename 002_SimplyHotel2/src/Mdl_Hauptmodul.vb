@@ -1306,7 +1306,9 @@ lodfg:      ' Hier hinspringen nach der Benutzerneuanmeldung.
                         ' Schließe die Datei
                     Catch
                         ' Toubleshooting/Errorhandling, falls es denn nötig sein sollte
-
+                        FileClose(Freifile)
+                        MessageBox.Show("Die Updatedatei konnte nicht erstellt werden. Die neue Programmdatei wurde nicht installiert.", "Update nicht möglich", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Return
                     End Try
 
                     System.Diagnostics.Process.Start("update.bat")
