@@ -1344,7 +1344,7 @@ NaechsteSeite:
                 zeilennummer += .nHeight + 0.05
 
                 'Neue Seite falls kein Platz
-                If zeilennummer > 17 And i + 1 < LView.Items.Count - 1 Then
+                If zeilennummer > 17 And i + 1 < LView.Items.Count Then
                     AktuelleSeite = AktuelleSeite + 1
 
                     zeilennummer += .nHeight + 0.1
@@ -2125,7 +2125,7 @@ NaechsteSeite:
             Dim MaxErwachsene, MaxKinder As Integer
 
             .TextBold = False
-            ' All rows go on the first page. NaechsteSeite is not called in this loop.
+            ' Rows continue on a new page when NaechsteSeite breaks after a row.
             For i As Integer = 1 To MaxReservierungengeladen
                 ' LadeReservierungsDetails overwrites ReservierungenDetails(1) for each room. The
                 ' group header above used the record loaded by the caller. After the loop,
@@ -2151,6 +2151,13 @@ NaechsteSeite:
 
                 .WriteBox(RandLinks + 9.3, ZeilenNummer, RandLinks + 18, VpeControl.VFREE, AdresseVariabel)
                 ZeilenNummer += .nHeight + 1 / 10
+
+                'Seitenumbruch überprüfen
+                ZeilenNummer = NaechsteSeite(ZeilenNummer, VPEReport, False, True)
+                .PenSize = 0
+                .SetFont("Arial", 10)
+                .TextBold = False
+                .TextAlignment = TextAlignment.Left
 
             Next
 
