@@ -381,14 +381,18 @@ Partial Public Class Frm_Einstellungen
     Private Sub FarbverlaufMitRahmen_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim Breite As Integer = CType(sender, Control).Width - 1
         Dim Hoehe As Integer = CType(sender, Control).Height - 1
-        e.Graphics.FillRectangle(New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(Breite * 2, 0), CType(sender, Control).BackColor, Color.White), 0, 0, Breite, Hoehe)
-        e.Graphics.DrawRectangle(New Pen(Color.Gray, 1), New Rectangle(0, 0, Breite, Hoehe))
+        Using Verlauf As New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(Breite * 2, 0), CType(sender, Control).BackColor, Color.White), RahmenStift As New Pen(Color.Gray, 1)
+            e.Graphics.FillRectangle(Verlauf, 0, 0, Breite, Hoehe)
+            e.Graphics.DrawRectangle(RahmenStift, New Rectangle(0, 0, Breite, Hoehe))
+        End Using
     End Sub
 
     Private Sub PaintEventAllerPanelsFuerRahmenSilber(sender As Object, e As PaintEventArgs) Handles Panel_APPZugang.Paint, Panel_HousekeepingApp.Paint, Panel_RundUmAPPRechte.Paint, Panel_Zweitwaehrung.Paint
         Dim Rahmen As Panel = CType(sender, Panel)
         Rahmen.BorderStyle = BorderStyle.None
-        e.Graphics.DrawRectangle(New Pen(Color.FromArgb(224, 224, 224), 1), New Rectangle(0, 0, Rahmen.Width - 1, Rahmen.Height - 1))
+        Using RahmenStift As New Pen(Color.FromArgb(224, 224, 224), 1)
+            e.Graphics.DrawRectangle(RahmenStift, New Rectangle(0, 0, Rahmen.Width - 1, Rahmen.Height - 1))
+        End Using
     End Sub
 
     ''' <summary>

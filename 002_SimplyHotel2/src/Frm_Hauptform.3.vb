@@ -504,7 +504,9 @@ Partial Public Class Frm_Hauptform
 
     Private Sub Panel_Nachricht_Paint(sender As Object, e As PaintEventArgs) Handles Panel_Nachricht.Paint
         Panel_Nachricht.BorderStyle = BorderStyle.None
-        e.Graphics.DrawRectangle(New Pen(Color.FromArgb(224, 224, 224), 1), New Rectangle(0, 0, Panel_Nachricht.Width - 1, Panel_Nachricht.Height - 1))
+        Using RahmenStift As New Pen(Color.FromArgb(224, 224, 224), 1)
+            e.Graphics.DrawRectangle(RahmenStift, New Rectangle(0, 0, Panel_Nachricht.Width - 1, Panel_Nachricht.Height - 1))
+        End Using
     End Sub
 
     Private Sub Panel_Nachricht_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel_Nachricht.MouseDown

@@ -429,8 +429,10 @@ Partial Public Class Frm_buchung
         Dim X As Integer = 0
         Dim Y As Integer = 0
 
-        e.Graphics.FillRectangle(New System.Drawing.Drawing2D.LinearGradientBrush(New Point(X, Y), New Point(X + (Breite * 2), Y), Panel.BackColor, Color.White), X, Y, Breite, Höhe)
-        e.Graphics.DrawRectangle(New Pen(Color.Gray, 1), New Rectangle(X, Y, Breite, Höhe))
+        Using Verlauf As New System.Drawing.Drawing2D.LinearGradientBrush(New Point(X, Y), New Point(X + (Breite * 2), Y), Panel.BackColor, Color.White), RahmenStift As New Pen(Color.Gray, 1)
+            e.Graphics.FillRectangle(Verlauf, X, Y, Breite, Höhe)
+            e.Graphics.DrawRectangle(RahmenStift, New Rectangle(X, Y, Breite, Höhe))
+        End Using
 
     End Sub
     ''' <summary>
@@ -445,7 +447,9 @@ Partial Public Class Frm_buchung
         Dim X As Integer = 0
         Dim Y As Integer = 0
 
-        e.Graphics.FillRectangle(New System.Drawing.Drawing2D.LinearGradientBrush(New Point(X, Y), New Point(X + (Breite * 2), Y), Panel.BackColor, Color.White), X, Y, Breite, Höhe)
+        Using Verlauf As New System.Drawing.Drawing2D.LinearGradientBrush(New Point(X, Y), New Point(X + (Breite * 2), Y), Panel.BackColor, Color.White)
+            e.Graphics.FillRectangle(Verlauf, X, Y, Breite, Höhe)
+        End Using
 
     End Sub
 
@@ -461,7 +465,9 @@ Partial Public Class Frm_buchung
         ' The minus 1 keeps the right and bottom edges of the frame inside the panel.
         Dim Rechteck As Rectangle = New Rectangle(0, 0, Panel.Width - 1, Panel.Height - 1) 'Die Grösse vom Rechteck definieren
 
-        e.Graphics.DrawRectangle(New Pen(Color.FromArgb(224, 224, 224), 1), Rechteck) 'Zeichne Rahmen mit der Pen
+        Using RahmenStift As New Pen(Color.FromArgb(224, 224, 224), 1)
+            e.Graphics.DrawRectangle(RahmenStift, Rechteck) 'Zeichne Rahmen mit der Pen
+        End Using
 
     End Sub
     ''' <summary>
