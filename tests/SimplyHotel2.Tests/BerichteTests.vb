@@ -1,4 +1,4 @@
-' Berichtsfenster Frm_Berichte: X/Z-Bericht, Tagesbericht, Hotelauslastung, Tourismusstatistik (Issue 7).
+' Berichtsfenster Frm_Berichte: X/Z-Bericht, Tagesbericht, Hotelauslastung, Tourismusstatistik.
 <Collection("Programmzustand")>
 Public Class BerichteTests
 

@@ -1,4 +1,4 @@
-' Fiscal register EFSTA (Austria RKSV, Germany TSE) against the stand-in service of stubs/Hosts (Issue 10).
+' Fiscal register EFSTA (Austria RKSV, Germany TSE) against the stand-in service of stubs/Hosts.
 <Collection("Programmzustand")>
 Public Class EfstaTests
     Implements IClassFixture(Of HostsProzess), IDisposable
