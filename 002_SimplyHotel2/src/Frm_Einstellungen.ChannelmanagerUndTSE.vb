@@ -253,7 +253,7 @@ Partial Public Class Frm_Einstellungen
     End Sub
 
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+    Private Sub Button_CM_AlleBuchungenAbrufen_Click(sender As Object, e As EventArgs) Handles Button_CM_AlleBuchungenAbrufen.Click
         Me.Cursor = Cursors.WaitCursor
         Dim Anfrage As String = Modul_OTA_PingRQ("Pingtest_SH2")
         If InStr(Anfrage, "<Success/>") = 0 Then

@@ -22,7 +22,7 @@ Partial Class Frm_Einstellungen
     Friend WithEvents Panel_RundUmAPPRechte As System.Windows.Forms.Panel
     Friend WithEvents ListView_AppRechte As System.Windows.Forms.ListView
     Friend WithEvents TextBox_AppRechtePasswort As System.Windows.Forms.TextBox
-    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel_AppPortal As System.Windows.Forms.LinkLabel
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents ComboBox_APPUser As System.Windows.Forms.ComboBox
     Friend WithEvents TextBox_AppRechteName As System.Windows.Forms.TextBox
@@ -42,9 +42,9 @@ Partial Class Frm_Einstellungen
     Friend WithEvents CheckBox_AppsVerwenden As System.Windows.Forms.CheckBox
     Friend WithEvents Label42 As System.Windows.Forms.Label
     Friend WithEvents TextBox_AppsModulaktivierung As System.Windows.Forms.TextBox
-    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_APP_IntervallManuell As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_APP_IntervallEreignis As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_APP_Intervall30 As System.Windows.Forms.RadioButton
     Friend WithEvents PictureBox26 As System.Windows.Forms.PictureBox
     Friend WithEvents TextBox_CM_PropertyID As System.Windows.Forms.TextBox
     Friend WithEvents Label53 As System.Windows.Forms.Label

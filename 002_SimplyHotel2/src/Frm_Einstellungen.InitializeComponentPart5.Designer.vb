@@ -66,9 +66,9 @@ Partial Class Frm_Einstellungen
         Me.Panel_ChannelManager.Controls.Add(Me.Button_CM_Preishochladen)
         Me.Panel_ChannelManager.Controls.Add(Me.Button_CM_VerfuegbarkeitenHochladen)
         Me.Panel_ChannelManager.Controls.Add(Me.Button_Preisvorschau)
-        Me.Panel_ChannelManager.Controls.Add(Me.Button10)
-        Me.Panel_ChannelManager.Controls.Add(Me.Button9)
-        Me.Panel_ChannelManager.Controls.Add(Me.Button13)
+        Me.Panel_ChannelManager.Controls.Add(Me.Button_OTA_HotelSearchRQ)
+        Me.Panel_ChannelManager.Controls.Add(Me.Button_OTA_HotelAvailRQ)
+        Me.Panel_ChannelManager.Controls.Add(Me.Button_OTA_CancelRQ)
         Me.Panel_ChannelManager.Location = New System.Drawing.Point(341, 102)
         Me.Panel_ChannelManager.Name = "Panel_ChannelManager"
         Me.Panel_ChannelManager.Size = New System.Drawing.Size(135, 677)
@@ -82,10 +82,10 @@ Partial Class Frm_Einstellungen
         Me.Panel_Channelmanager1.Controls.Add(Me.Label16)
         Me.Panel_Channelmanager1.Controls.Add(Me.Label93)
         Me.Panel_Channelmanager1.Controls.Add(Me.CheckBox_CMLogging)
-        Me.Panel_Channelmanager1.Controls.Add(Me.Button5)
+        Me.Panel_Channelmanager1.Controls.Add(Me.Button_CM_AlleBuchungenAbrufen)
         Me.Panel_Channelmanager1.Controls.Add(Me.ComboBox_AbrufIntervall)
         Me.Panel_Channelmanager1.Controls.Add(Me.Label94)
-        Me.Panel_Channelmanager1.Controls.Add(Me.Button12)
+        Me.Panel_Channelmanager1.Controls.Add(Me.Button_CM_NeueBuchungenAbrufen)
         Me.Panel_Channelmanager1.Controls.Add(Me.Label102)
         Me.Panel_Channelmanager1.Controls.Add(Me.NumericUpDown_CM_Y2)
         Me.Panel_Channelmanager1.Controls.Add(Me.Label103)
@@ -174,21 +174,21 @@ Partial Class Frm_Einstellungen
         Me.CheckBox_CMLogging.Text = "Logging aktivieren"
         Me.CheckBox_CMLogging.UseVisualStyleBackColor = True
         '
-        'Button5
+        'Button_CM_AlleBuchungenAbrufen
         '
-        Me.Button5.BackColor = System.Drawing.Color.White
-        Me.Button5.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button5.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button5.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.Button5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button5.Location = New System.Drawing.Point(989, 435)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(200, 23)
-        Me.Button5.TabIndex = 495
-        Me.Button5.TabStop = False
-        Me.Button5.Text = "Alle Buchungen abrufen"
-        Me.Button5.UseVisualStyleBackColor = False
-        Me.Button5.Visible = False
+        Me.Button_CM_AlleBuchungenAbrufen.BackColor = System.Drawing.Color.White
+        Me.Button_CM_AlleBuchungenAbrufen.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_CM_AlleBuchungenAbrufen.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Button_CM_AlleBuchungenAbrufen.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.Button_CM_AlleBuchungenAbrufen.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_CM_AlleBuchungenAbrufen.Location = New System.Drawing.Point(989, 435)
+        Me.Button_CM_AlleBuchungenAbrufen.Name = "Button_CM_AlleBuchungenAbrufen"
+        Me.Button_CM_AlleBuchungenAbrufen.Size = New System.Drawing.Size(200, 23)
+        Me.Button_CM_AlleBuchungenAbrufen.TabIndex = 495
+        Me.Button_CM_AlleBuchungenAbrufen.TabStop = False
+        Me.Button_CM_AlleBuchungenAbrufen.Text = "Alle Buchungen abrufen"
+        Me.Button_CM_AlleBuchungenAbrufen.UseVisualStyleBackColor = False
+        Me.Button_CM_AlleBuchungenAbrufen.Visible = False
         '
         'ComboBox_AbrufIntervall
         '
@@ -214,21 +214,21 @@ Partial Class Frm_Einstellungen
         Me.Label94.TabIndex = 514
         Me.Label94.Text = "Synchronisierungsintervall in Minuten:"
         '
-        'Button12
+        'Button_CM_NeueBuchungenAbrufen
         '
-        Me.Button12.BackColor = System.Drawing.Color.White
-        Me.Button12.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button12.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button12.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.Button12.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button12.Location = New System.Drawing.Point(989, 407)
-        Me.Button12.Name = "Button12"
-        Me.Button12.Size = New System.Drawing.Size(200, 23)
-        Me.Button12.TabIndex = 490
-        Me.Button12.TabStop = False
-        Me.Button12.Text = "Neue Buchungen abrufen"
-        Me.Button12.UseVisualStyleBackColor = False
-        Me.Button12.Visible = False
+        Me.Button_CM_NeueBuchungenAbrufen.BackColor = System.Drawing.Color.White
+        Me.Button_CM_NeueBuchungenAbrufen.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_CM_NeueBuchungenAbrufen.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Button_CM_NeueBuchungenAbrufen.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.Button_CM_NeueBuchungenAbrufen.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_CM_NeueBuchungenAbrufen.Location = New System.Drawing.Point(989, 407)
+        Me.Button_CM_NeueBuchungenAbrufen.Name = "Button_CM_NeueBuchungenAbrufen"
+        Me.Button_CM_NeueBuchungenAbrufen.Size = New System.Drawing.Size(200, 23)
+        Me.Button_CM_NeueBuchungenAbrufen.TabIndex = 490
+        Me.Button_CM_NeueBuchungenAbrufen.TabStop = False
+        Me.Button_CM_NeueBuchungenAbrufen.Text = "Neue Buchungen abrufen"
+        Me.Button_CM_NeueBuchungenAbrufen.UseVisualStyleBackColor = False
+        Me.Button_CM_NeueBuchungenAbrufen.Visible = False
         '
         'Label102
         '
@@ -704,53 +704,53 @@ Partial Class Frm_Einstellungen
         Me.Button_Preisvorschau.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.Button_Preisvorschau.UseVisualStyleBackColor = False
         '
-        'Button10
+        'Button_OTA_HotelSearchRQ
         '
-        Me.Button10.BackColor = System.Drawing.Color.White
-        Me.Button10.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button10.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button10.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.Button10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button10.Location = New System.Drawing.Point(528, 642)
-        Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(200, 23)
-        Me.Button10.TabIndex = 488
-        Me.Button10.TabStop = False
-        Me.Button10.Text = "OTA_HotelSearchRQ"
-        Me.Button10.UseVisualStyleBackColor = False
-        Me.Button10.Visible = False
+        Me.Button_OTA_HotelSearchRQ.BackColor = System.Drawing.Color.White
+        Me.Button_OTA_HotelSearchRQ.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_OTA_HotelSearchRQ.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Button_OTA_HotelSearchRQ.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.Button_OTA_HotelSearchRQ.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_OTA_HotelSearchRQ.Location = New System.Drawing.Point(528, 642)
+        Me.Button_OTA_HotelSearchRQ.Name = "Button_OTA_HotelSearchRQ"
+        Me.Button_OTA_HotelSearchRQ.Size = New System.Drawing.Size(200, 23)
+        Me.Button_OTA_HotelSearchRQ.TabIndex = 488
+        Me.Button_OTA_HotelSearchRQ.TabStop = False
+        Me.Button_OTA_HotelSearchRQ.Text = "OTA_HotelSearchRQ"
+        Me.Button_OTA_HotelSearchRQ.UseVisualStyleBackColor = False
+        Me.Button_OTA_HotelSearchRQ.Visible = False
         '
-        'Button9
+        'Button_OTA_HotelAvailRQ
         '
-        Me.Button9.BackColor = System.Drawing.Color.White
-        Me.Button9.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button9.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button9.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.Button9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button9.Location = New System.Drawing.Point(528, 617)
-        Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(200, 23)
-        Me.Button9.TabIndex = 487
-        Me.Button9.TabStop = False
-        Me.Button9.Text = "OTA_HotelAvailRQ"
-        Me.Button9.UseVisualStyleBackColor = False
-        Me.Button9.Visible = False
+        Me.Button_OTA_HotelAvailRQ.BackColor = System.Drawing.Color.White
+        Me.Button_OTA_HotelAvailRQ.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_OTA_HotelAvailRQ.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Button_OTA_HotelAvailRQ.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.Button_OTA_HotelAvailRQ.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_OTA_HotelAvailRQ.Location = New System.Drawing.Point(528, 617)
+        Me.Button_OTA_HotelAvailRQ.Name = "Button_OTA_HotelAvailRQ"
+        Me.Button_OTA_HotelAvailRQ.Size = New System.Drawing.Size(200, 23)
+        Me.Button_OTA_HotelAvailRQ.TabIndex = 487
+        Me.Button_OTA_HotelAvailRQ.TabStop = False
+        Me.Button_OTA_HotelAvailRQ.Text = "OTA_HotelAvailRQ"
+        Me.Button_OTA_HotelAvailRQ.UseVisualStyleBackColor = False
+        Me.Button_OTA_HotelAvailRQ.Visible = False
         '
-        'Button13
+        'Button_OTA_CancelRQ
         '
-        Me.Button13.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Button13.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button13.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button13.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.Button13.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Button13.Location = New System.Drawing.Point(528, 591)
-        Me.Button13.Name = "Button13"
-        Me.Button13.Size = New System.Drawing.Size(200, 23)
-        Me.Button13.TabIndex = 491
-        Me.Button13.TabStop = False
-        Me.Button13.Text = "5 OTA_CancelRQ"
-        Me.Button13.UseVisualStyleBackColor = False
-        Me.Button13.Visible = False
+        Me.Button_OTA_CancelRQ.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Button_OTA_CancelRQ.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_OTA_CancelRQ.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Button_OTA_CancelRQ.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.Button_OTA_CancelRQ.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Button_OTA_CancelRQ.Location = New System.Drawing.Point(528, 591)
+        Me.Button_OTA_CancelRQ.Name = "Button_OTA_CancelRQ"
+        Me.Button_OTA_CancelRQ.Size = New System.Drawing.Size(200, 23)
+        Me.Button_OTA_CancelRQ.TabIndex = 491
+        Me.Button_OTA_CancelRQ.TabStop = False
+        Me.Button_OTA_CancelRQ.Text = "5 OTA_CancelRQ"
+        Me.Button_OTA_CancelRQ.UseVisualStyleBackColor = False
+        Me.Button_OTA_CancelRQ.Visible = False
         '
         'Panel_Webbuchung
         '
@@ -799,11 +799,11 @@ Partial Class Frm_Einstellungen
         '
         Me.Panel_HousekeepingApp.BackColor = System.Drawing.Color.White
         Me.Panel_HousekeepingApp.Controls.Add(Me.Label_APPLizenzdauer)
-        Me.Panel_HousekeepingApp.Controls.Add(Me.RadioButton3)
+        Me.Panel_HousekeepingApp.Controls.Add(Me.RadioButton_APP_IntervallManuell)
         Me.Panel_HousekeepingApp.Controls.Add(Me.PictureBox20)
-        Me.Panel_HousekeepingApp.Controls.Add(Me.RadioButton2)
+        Me.Panel_HousekeepingApp.Controls.Add(Me.RadioButton_APP_IntervallEreignis)
         Me.Panel_HousekeepingApp.Controls.Add(Me.CheckBox_AppsVerwenden)
-        Me.Panel_HousekeepingApp.Controls.Add(Me.RadioButton1)
+        Me.Panel_HousekeepingApp.Controls.Add(Me.RadioButton_APP_Intervall30)
         Me.Panel_HousekeepingApp.Controls.Add(Me.Label21)
         Me.Panel_HousekeepingApp.Controls.Add(Me.Label42)
         Me.Panel_HousekeepingApp.Controls.Add(Me.TextBox_AppsModulaktivierung)
@@ -839,17 +839,17 @@ Partial Class Frm_Einstellungen
         Me.Label_APPLizenzdauer.TabIndex = 396
         Me.Label_APPLizenzdauer.Text = "..."
         '
-        'RadioButton3
+        'RadioButton_APP_IntervallManuell
         '
-        Me.RadioButton3.AutoSize = True
-        Me.RadioButton3.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.RadioButton3.Location = New System.Drawing.Point(159, 491)
-        Me.RadioButton3.Name = "RadioButton3"
-        Me.RadioButton3.Size = New System.Drawing.Size(87, 17)
-        Me.RadioButton3.TabIndex = 395
-        Me.RadioButton3.TabStop = True
-        Me.RadioButton3.Text = "nur manuell"
-        Me.RadioButton3.UseVisualStyleBackColor = True
+        Me.RadioButton_APP_IntervallManuell.AutoSize = True
+        Me.RadioButton_APP_IntervallManuell.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.RadioButton_APP_IntervallManuell.Location = New System.Drawing.Point(159, 491)
+        Me.RadioButton_APP_IntervallManuell.Name = "RadioButton_APP_IntervallManuell"
+        Me.RadioButton_APP_IntervallManuell.Size = New System.Drawing.Size(87, 17)
+        Me.RadioButton_APP_IntervallManuell.TabIndex = 395
+        Me.RadioButton_APP_IntervallManuell.TabStop = True
+        Me.RadioButton_APP_IntervallManuell.Text = "nur manuell"
+        Me.RadioButton_APP_IntervallManuell.UseVisualStyleBackColor = True
         '
         'PictureBox20
         '
@@ -861,17 +861,17 @@ Partial Class Frm_Einstellungen
         Me.PictureBox20.TabIndex = 368
         Me.PictureBox20.TabStop = False
         '
-        'RadioButton2
+        'RadioButton_APP_IntervallEreignis
         '
-        Me.RadioButton2.AutoSize = True
-        Me.RadioButton2.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.RadioButton2.Location = New System.Drawing.Point(159, 470)
-        Me.RadioButton2.Name = "RadioButton2"
-        Me.RadioButton2.Size = New System.Drawing.Size(171, 17)
-        Me.RadioButton2.TabIndex = 394
-        Me.RadioButton2.TabStop = True
-        Me.RadioButton2.Text = "ereignisbezogen alle 60 Sek."
-        Me.RadioButton2.UseVisualStyleBackColor = True
+        Me.RadioButton_APP_IntervallEreignis.AutoSize = True
+        Me.RadioButton_APP_IntervallEreignis.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.RadioButton_APP_IntervallEreignis.Location = New System.Drawing.Point(159, 470)
+        Me.RadioButton_APP_IntervallEreignis.Name = "RadioButton_APP_IntervallEreignis"
+        Me.RadioButton_APP_IntervallEreignis.Size = New System.Drawing.Size(171, 17)
+        Me.RadioButton_APP_IntervallEreignis.TabIndex = 394
+        Me.RadioButton_APP_IntervallEreignis.TabStop = True
+        Me.RadioButton_APP_IntervallEreignis.Text = "ereignisbezogen alle 60 Sek."
+        Me.RadioButton_APP_IntervallEreignis.UseVisualStyleBackColor = True
         '
         'CheckBox_AppsVerwenden
         '
@@ -886,17 +886,17 @@ Partial Class Frm_Einstellungen
         Me.CheckBox_AppsVerwenden.Text = "APPs verwenden"
         Me.CheckBox_AppsVerwenden.UseVisualStyleBackColor = True
         '
-        'RadioButton1
+        'RadioButton_APP_Intervall30
         '
-        Me.RadioButton1.AutoSize = True
-        Me.RadioButton1.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.RadioButton1.Location = New System.Drawing.Point(159, 449)
-        Me.RadioButton1.Name = "RadioButton1"
-        Me.RadioButton1.Size = New System.Drawing.Size(105, 17)
-        Me.RadioButton1.TabIndex = 393
-        Me.RadioButton1.TabStop = True
-        Me.RadioButton1.Text = "alle 30 Minuten"
-        Me.RadioButton1.UseVisualStyleBackColor = True
+        Me.RadioButton_APP_Intervall30.AutoSize = True
+        Me.RadioButton_APP_Intervall30.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.RadioButton_APP_Intervall30.Location = New System.Drawing.Point(159, 449)
+        Me.RadioButton_APP_Intervall30.Name = "RadioButton_APP_Intervall30"
+        Me.RadioButton_APP_Intervall30.Size = New System.Drawing.Size(105, 17)
+        Me.RadioButton_APP_Intervall30.TabIndex = 393
+        Me.RadioButton_APP_Intervall30.TabStop = True
+        Me.RadioButton_APP_Intervall30.Text = "alle 30 Minuten"
+        Me.RadioButton_APP_Intervall30.UseVisualStyleBackColor = True
         '
         'Label21
         '
@@ -951,7 +951,7 @@ Partial Class Frm_Einstellungen
         '
         Me.Panel_APPZugang.Controls.Add(Me.Button_APPUpload)
         Me.Panel_APPZugang.Controls.Add(Me.Label_AppPasswort)
-        Me.Panel_APPZugang.Controls.Add(Me.LinkLabel1)
+        Me.Panel_APPZugang.Controls.Add(Me.LinkLabel_AppPortal)
         Me.Panel_APPZugang.Controls.Add(Me.Label_AppLogin)
         Me.Panel_APPZugang.Controls.Add(Me.Label37)
         Me.Panel_APPZugang.Controls.Add(Me.Label36)
@@ -985,15 +985,15 @@ Partial Class Frm_Einstellungen
         Me.Label_AppPasswort.TabIndex = 384
         Me.Label_AppPasswort.Text = "Passwörter bei den Benutzern vergeben"
         '
-        'LinkLabel1
+        'LinkLabel_AppPortal
         '
-        Me.LinkLabel1.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LinkLabel1.Location = New System.Drawing.Point(124, 58)
-        Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.Size = New System.Drawing.Size(199, 21)
-        Me.LinkLabel1.TabIndex = 371
-        Me.LinkLabel1.TabStop = True
-        Me.LinkLabel1.Text = "https://www.app-portal.example/login"
+        Me.LinkLabel_AppPortal.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LinkLabel_AppPortal.Location = New System.Drawing.Point(124, 58)
+        Me.LinkLabel_AppPortal.Name = "LinkLabel_AppPortal"
+        Me.LinkLabel_AppPortal.Size = New System.Drawing.Size(199, 21)
+        Me.LinkLabel_AppPortal.TabIndex = 371
+        Me.LinkLabel_AppPortal.TabStop = True
+        Me.LinkLabel_AppPortal.Text = "https://www.app-portal.example/login"
         '
         'Label_AppLogin
         '

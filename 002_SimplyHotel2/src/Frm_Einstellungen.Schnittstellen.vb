@@ -174,7 +174,7 @@ Partial Public Class Frm_Einstellungen
         Process.Start(LinkLabel_EFSTADienst.Text)
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub LinkLabel_AppPortal_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel_AppPortal.LinkClicked
         ' Logindaten is empty until an app user is selected, and then carries that user's login
         ' and password as the query string.
         WebBrowser1.Navigate("https://portal.example/login.asp" & Logindaten)
@@ -385,16 +385,16 @@ Partial Public Class Frm_Einstellungen
         End If
     End Sub
 
-    Private Sub RadioButton1_Click(sender As Object, e As EventArgs) Handles RadioButton1.Click
+    Private Sub RadioButton_APP_Intervall30_Click(sender As Object, e As EventArgs) Handles RadioButton_APP_Intervall30.Click
         ' The three radio buttons map to intervals 0, 1 and 2.
         My.Settings.APPIntervall = 0
     End Sub
 
-    Private Sub RadioButton2_Click(sender As Object, e As EventArgs) Handles RadioButton2.Click
+    Private Sub RadioButton_APP_IntervallEreignis_Click(sender As Object, e As EventArgs) Handles RadioButton_APP_IntervallEreignis.Click
         My.Settings.APPIntervall = 1
     End Sub
 
-    Private Sub RadioButton3_Click(sender As Object, e As EventArgs) Handles RadioButton3.Click
+    Private Sub RadioButton_APP_IntervallManuell_Click(sender As Object, e As EventArgs) Handles RadioButton_APP_IntervallManuell.Click
         My.Settings.APPIntervall = 2
     End Sub
 
@@ -484,7 +484,7 @@ Partial Public Class Frm_Einstellungen
         My.Settings.CM_PropertyID = TextBox_CM_PropertyID.Text
     End Sub
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click    'Pingtest
+    Private Sub Button_OTA_HotelAvailRQ_Click(sender As Object, e As EventArgs) Handles Button_OTA_HotelAvailRQ.Click    'Pingtest
         ' Every test first pings the channel manager. A reply without "<Success/>" stops the test.
         Dim ServerAntwort As String = Modul_OTA_PingRQ("Pingtest_SH2")
 
@@ -502,7 +502,7 @@ Partial Public Class Frm_Einstellungen
 
     End Sub
 
-    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+    Private Sub Button_OTA_HotelSearchRQ_Click(sender As Object, e As EventArgs) Handles Button_OTA_HotelSearchRQ.Click
         Dim ServerAntwort As String = Modul_OTA_PingRQ("Pingtest_SH2")
 
         If InStr(ServerAntwort, "<Success/>") = 0 Then
@@ -518,7 +518,7 @@ Partial Public Class Frm_Einstellungen
 
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+    Private Sub Button_CM_NeueBuchungenAbrufen_Click(sender As Object, e As EventArgs) Handles Button_CM_NeueBuchungenAbrufen.Click
         Me.Cursor = Cursors.WaitCursor
 
         Dim ServerAntwort As String = Modul_OTA_PingRQ("Pingtest_SH2")
@@ -543,7 +543,7 @@ Partial Public Class Frm_Einstellungen
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+    Private Sub Button_OTA_CancelRQ_Click(sender As Object, e As EventArgs) Handles Button_OTA_CancelRQ.Click
         Dim ServerAntwort As String = Modul_OTA_PingRQ("Pingtest_SH2")
 
         If InStr(ServerAntwort, "<Success/>") = 0 Then

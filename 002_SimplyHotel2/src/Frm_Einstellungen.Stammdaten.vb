@@ -53,9 +53,9 @@ Partial Public Class Frm_Einstellungen
             TextBox_AppsModulaktivierung.Text = My.Settings.APPAktivierungskey
             ' TextChanged does not fire for an empty key, so the check runs here as well.
             TextBox_AppsModulaktivierung_KeyUp(TextBox_AppsModulaktivierung, Nothing)
-            RadioButton1.Checked = My.Settings.APPIntervall = 0
-            RadioButton2.Checked = My.Settings.APPIntervall = 1
-            RadioButton3.Checked = My.Settings.APPIntervall = 2
+            RadioButton_APP_Intervall30.Checked = My.Settings.APPIntervall = 0
+            RadioButton_APP_IntervallEreignis.Checked = My.Settings.APPIntervall = 1
+            RadioButton_APP_IntervallManuell.Checked = My.Settings.APPIntervall = 2
             TextBox_AppsHotelbezeichnung.Text = My.Settings.APPHotelname
 
             ' Fiskal

@@ -417,10 +417,10 @@ Partial Public Class Frm_Einstellungen
     Friend WithEvents Label24 As Label
     Friend WithEvents RadioButton_CM_IntervallBuchung As RadioButton
     Friend WithEvents PictureBox27 As PictureBox
-    Friend WithEvents Button9 As Button
-    Friend WithEvents Button10 As Button
-    Friend WithEvents Button13 As Button
-    Friend WithEvents Button12 As Button
+    Friend WithEvents Button_OTA_HotelAvailRQ As Button
+    Friend WithEvents Button_OTA_HotelSearchRQ As Button
+    Friend WithEvents Button_OTA_CancelRQ As Button
+    Friend WithEvents Button_CM_NeueBuchungenAbrufen As Button
     Friend WithEvents Button_CM_Hotelinfos As Button
     Friend WithEvents Panel_RundUmHotelInfos As Panel
     Friend WithEvents ListView_CM_Hotelinfos As ListView
@@ -438,7 +438,7 @@ Partial Public Class Frm_Einstellungen
     Friend WithEvents NumericUpDown_CM_X1 As NumericUpDown
     Friend WithEvents Label98 As Label
     Friend WithEvents Label100 As Label
-    Friend WithEvents Button5 As Button
+    Friend WithEvents Button_CM_AlleBuchungenAbrufen As Button
     Friend WithEvents Button_CM_Preishochladen As Button
     Friend WithEvents Label94 As Label
     Friend WithEvents ComboBox_AbrufIntervall As ComboBox

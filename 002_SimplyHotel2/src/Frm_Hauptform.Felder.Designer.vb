@@ -9,7 +9,7 @@ Partial Class Frm_Hauptform
     Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
     Friend WithEvents ToolStripMenuItem18 As ToolStripMenuItem
     Friend WithEvents Timer_APP As Timer
-    Friend WithEvents ToolStripMenuItem19 As ToolStripMenuItem
+    Friend WithEvents PreisvorschauToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ZBerichttäglichToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Timer_CM As Timer
     Friend WithEvents PictureBox_Timer1 As PictureBox

@@ -15,7 +15,7 @@ Partial Public Class Frm_Hauptform
         Timer_APP.Start()
     End Sub
 
-    Private Sub ToolStripMenuItem19_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem19.Click
+    Private Sub PreisvorschauToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PreisvorschauToolStripMenuItem.Click
         Frm_Channelmanager.ShowDialog()
     End Sub
 

@@ -41,7 +41,7 @@ Partial Class Frm_Hauptform
         Me.ToolStripMenuItem14 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ErweiterteBelegsucheToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem16 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem19 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PreisvorschauToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ZBerichttäglichToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.DatensicherungDurchführenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -71,7 +71,7 @@ Partial Class Frm_Hauptform
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.NullbelegErstellenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FinanzexportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem13 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ZahlbelegeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.OnlineBenutzerhandbuchToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OnlineUpdateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -487,7 +487,7 @@ Partial Class Frm_Hauptform
         '
         'DateiToolStripMenuItem
         '
-        Me.DateiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GästekarteiToolStripMenuItem, Me.SofortverkaufToolStripMenuItem, Me.SammelrechnungToolStripMenuItem, Me.ToolStripMenuItem14, Me.ErweiterteBelegsucheToolStripMenuItem, Me.ToolStripMenuItem16, Me.ToolStripMenuItem19, Me.ZBerichttäglichToolStripMenuItem, Me.ToolStripSeparator1, Me.DatensicherungDurchführenToolStripMenuItem, Me.GrundeinstellungenToolStripMenuItem, Me.ToolStripSeparator2, Me.BenutzerAbUndAnmeldenToolStripMenuItem, Me.BeendenToolStripMenuItem})
+        Me.DateiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GästekarteiToolStripMenuItem, Me.SofortverkaufToolStripMenuItem, Me.SammelrechnungToolStripMenuItem, Me.ToolStripMenuItem14, Me.ErweiterteBelegsucheToolStripMenuItem, Me.ToolStripMenuItem16, Me.PreisvorschauToolStripMenuItem, Me.ZBerichttäglichToolStripMenuItem, Me.ToolStripSeparator1, Me.DatensicherungDurchführenToolStripMenuItem, Me.GrundeinstellungenToolStripMenuItem, Me.ToolStripSeparator2, Me.BenutzerAbUndAnmeldenToolStripMenuItem, Me.BeendenToolStripMenuItem})
         Me.DateiToolStripMenuItem.Font = New System.Drawing.Font("Segoe UI", 8.25!)
         Me.DateiToolStripMenuItem.Name = "DateiToolStripMenuItem"
         Me.DateiToolStripMenuItem.Size = New System.Drawing.Size(46, 20)
@@ -529,11 +529,11 @@ Partial Class Frm_Hauptform
         Me.ToolStripMenuItem16.Size = New System.Drawing.Size(287, 22)
         Me.ToolStripMenuItem16.Text = "Berichte"
         '
-        'ToolStripMenuItem19
+        'PreisvorschauToolStripMenuItem
         '
-        Me.ToolStripMenuItem19.Name = "ToolStripMenuItem19"
-        Me.ToolStripMenuItem19.Size = New System.Drawing.Size(287, 22)
-        Me.ToolStripMenuItem19.Text = "Verfügbare Kategorien und Preisvorschau"
+        Me.PreisvorschauToolStripMenuItem.Name = "PreisvorschauToolStripMenuItem"
+        Me.PreisvorschauToolStripMenuItem.Size = New System.Drawing.Size(287, 22)
+        Me.PreisvorschauToolStripMenuItem.Text = "Verfügbare Kategorien und Preisvorschau"
         '
         'ZBerichttäglichToolStripMenuItem
         '
@@ -708,7 +708,7 @@ Partial Class Frm_Hauptform
         '
         'ToolStripMenuItem2
         '
-        Me.ToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NullbelegErstellenToolStripMenuItem, Me.FinanzexportToolStripMenuItem, Me.ToolStripMenuItem13})
+        Me.ToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NullbelegErstellenToolStripMenuItem, Me.FinanzexportToolStripMenuItem, Me.ZahlbelegeToolStripMenuItem})
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         Me.ToolStripMenuItem2.Size = New System.Drawing.Size(106, 20)
         Me.ToolStripMenuItem2.Text = "Fiscalfunktionen"
@@ -725,11 +725,11 @@ Partial Class Frm_Hauptform
         Me.FinanzexportToolStripMenuItem.Size = New System.Drawing.Size(319, 22)
         Me.FinanzexportToolStripMenuItem.Text = "Finanzexport"
         '
-        'ToolStripMenuItem13
+        'ZahlbelegeToolStripMenuItem
         '
-        Me.ToolStripMenuItem13.Name = "ToolStripMenuItem13"
-        Me.ToolStripMenuItem13.Size = New System.Drawing.Size(319, 22)
-        Me.ToolStripMenuItem13.Text = "Zahlbelege"
+        Me.ZahlbelegeToolStripMenuItem.Name = "ZahlbelegeToolStripMenuItem"
+        Me.ZahlbelegeToolStripMenuItem.Size = New System.Drawing.Size(319, 22)
+        Me.ZahlbelegeToolStripMenuItem.Text = "Zahlbelege"
         '
         'ToolStripMenuItem1
         '

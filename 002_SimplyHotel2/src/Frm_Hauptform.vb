@@ -173,7 +173,7 @@ Partial Public Class Frm_Hauptform
     Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
     Friend WithEvents AbbrechenToolStripMenuItem1 As ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem14 As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem13 As ToolStripMenuItem
+    Friend WithEvents ZahlbelegeToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents PictureBox_Suche As PictureBox
     Friend WithEvents TextBox_Kalendertag As TextBox
     Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
