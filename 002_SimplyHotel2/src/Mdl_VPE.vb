@@ -2154,10 +2154,7 @@ NaechsteSeite:
 
                 'Seitenumbruch überprüfen
                 ZeilenNummer = NaechsteSeite(ZeilenNummer, VPEReport, False, True)
-                .PenSize = 0
                 .SetFont("Arial", 10)
-                .TextBold = False
-                .TextAlignment = TextAlignment.Left
 
             Next
 
