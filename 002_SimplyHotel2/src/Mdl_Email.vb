@@ -1,4 +1,4 @@
-Imports Limilabs.Mail
+﻿Imports Limilabs.Mail
 Imports Limilabs.Mail.Headers
 
 Module mdl_Email
@@ -109,13 +109,14 @@ Module mdl_Email
             Try
                 smtp.Connect(EmailKonto(1).Host, EmailKonto(1).port, EmailKonto(1).ssl)
 
-                smtp.UseBestLogin(EmailKonto(1).login, EmailKonto(1).passwort)
-
-                ' The connection is only upgraded when the server advertises STARTTLS.
+                ' The connection is only upgraded when the server advertises STARTTLS; the login
+                ' follows, so that the credentials go over the upgraded connection.
                 Dim secure As Boolean = smtp.SupportedExtensions().Contains(Limilabs.Client.SMTP.SmtpExtension.StartTLS)
                 If secure Then
                     smtp.StartTLS()
                 End If
+
+                smtp.UseBestLogin(EmailKonto(1).login, EmailKonto(1).passwort)
 
                 Frm_EmailVersandInProgress.Label_Titel.Text = "Email wird übertragen ..."
                 Application.DoEvents()
