@@ -310,7 +310,9 @@ Partial Public Class Frm_Berichte
                 V.SetFont("Arial", 10)
 
                 V.PenSize = 0
-                V.WriteBox(leftspace + 14, titeltextlinks, leftspace + 17, VFREE, "# " & Verpflegungsarten(ReservierungenDetails(1).ReserveDBL))
+                idx = ReservierungenDetails(1).ReserveDBL
+                If idx < 0 Or idx > 9 Then idx = 9
+                V.WriteBox(leftspace + 14, titeltextlinks, leftspace + 17, VFREE, "# " & Verpflegungsarten(idx))
 
                 ' The guest label is cut to 35 characters to fit the column from 8.5 to 16.
                 V.WriteBox(leftspace + 6.5, titeltextlinks, leftspace + 14, VFREE, Strings.Left(Reservierungen(p).buttonbezeichnung, 35))
@@ -431,7 +433,9 @@ Partial Public Class Frm_Berichte
                 V.SetFont("Arial", 10)
 
                 V.PenSize = 0
-                V.WriteBox(leftspace + 14, titeltextlinks, leftspace + 17, VFREE, "# " & Verpflegungsarten(ReservierungenDetails(1).ReserveDBL))
+                idx = ReservierungenDetails(1).ReserveDBL
+                If idx < 0 Or idx > 9 Then idx = 9
+                V.WriteBox(leftspace + 14, titeltextlinks, leftspace + 17, VFREE, "# " & Verpflegungsarten(idx))
 
                 V.WriteBox(leftspace + 6.5, titeltextlinks, leftspace + 14, VFREE, Strings.Left(Reservierungen(p).buttonbezeichnung, 35))
                 titeltextlinks = titeltextlinks + V.nHeight + 0.05

@@ -1,4 +1,4 @@
-' Berichtsfenster Frm_Berichte: X/Z-Bericht, Tagesbericht, Hotelauslastung, Tourismusstatistik.
+' Berichtsfenster Frm_Berichte: X/Z-Bericht, Tagesbericht, Hotelauslastung, Tourismusstatistik, Housekeeping.
 <Collection("Programmzustand")>
 Public Class BerichteTests
 
@@ -44,9 +44,9 @@ Public Class BerichteTests
         SpeichereRechnung()
     End Sub
 
-    Private Shared Sub SpeichereTestBuchung(Nr As String, Zimmernummer As Integer, von As Date, bis As Date, Status As Integer, Optional Herkunft As String = "", Optional Erwachsene As Integer = 2, Optional Kinder As Integer = 0)
+    Private Shared Sub SpeichereTestBuchung(Nr As String, Zimmernummer As Integer, von As Date, bis As Date, Status As Integer, Optional Herkunft As String = "", Optional Erwachsene As Integer = 2, Optional Kinder As Integer = 0, Optional Verpflegung As Double = 0)
         ReservierungenDetails(1) = New ResDetails_struct With {.reservierungsnummer = Nr, .zimmernummer = Zimmernummer, .von = von, .bis = bis,
-            .status = Status, .buttonbezeichnung = "Gast " & Nr, .Herkunft = Herkunft, .Erwachsene = Erwachsene, .Kinder = Kinder}
+            .status = Status, .buttonbezeichnung = "Gast " & Nr, .Herkunft = Herkunft, .Erwachsene = Erwachsene, .Kinder = Kinder, .ReserveDBL = Verpflegung}
         SpeichereReservierungKomplett()
     End Sub
 
@@ -165,6 +165,30 @@ Public Class BerichteTests
         Assert.Equal(3, Land("Insgesamt").Ankuenfte)
         Assert.Equal(12, Land("Insgesamt").Uebernachtungen)
         Assert.Contains("Tourismusstatistik", PdfText(f))
+        f.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Housekeeping_zeigt_je_Zimmer_die_eigene_Verpflegung()
+        Vorbereiten()
+        Verpflegungsarten(2) = "Halbpension"
+        Verpflegungsarten(3) = "Vollpension"
+        Verpflegungsarten(9) = "Sonstige"
+        Dim Tag As New Date(2023, 8, 1)
+        SpeichereTestBuchung("1", 1, Tag, Tag.AddDays(2), BuchungsBalkenState.bestaetigt, Verpflegung:=2)
+        SpeichereTestBuchung("2", 2, Tag, Tag.AddDays(3), BuchungsBalkenState.bestaetigt, Verpflegung:=12)
+        SpeichereTestBuchung("3", 3, Tag.AddDays(-2), Tag, BuchungsBalkenState.einchecheckt, Verpflegung:=3)
+        Dim f = ZeigeBerichte()
+        f.Button_Housekeeping.PerformClick()
+        f.CheckBox_Personenanzahl.Checked = False
+        f.MonthCalendar_Housekeeping.SetDate(Tag)
+
+        f.Button_HC_Bericht.PerformClick()
+        Dim Text = PdfText(f)
+
+        Assert.Contains("# Halbpension" & vbLf & "Gast 1", Text)
+        Assert.Contains("# Sonstige" & vbLf & "Gast 2", Text)
+        Assert.Contains("# Vollpension" & vbLf & "Gast 3", Text)
         f.Hide()
     End Sub
 
