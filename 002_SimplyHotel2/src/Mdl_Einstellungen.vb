@@ -61,9 +61,9 @@ Public Module mdl_Einstellungen
                 ' Peek returns -1 at the end of the file, which ends the loop.
                 Do While file.Peek > 0
                     Dim zeile As String = file.ReadLine
-                    Dim values() As String = zeile.Split(trennzeichen)
-                    ' Only the first three fields are read, and lines with a type not listed here
-                    ' are skipped.
+                    Dim values() As String = zeile.Split(trennzeichen.ToCharArray(), 3)
+                    ' The third field is the rest of the line, so a value may hold the separator.
+                    ' Lines with a type not listed here are skipped.
                     Select Case values(0)
                         Case "System.Boolean"
                             My.Settings(values(1)) = CBool(values(2))

@@ -84,11 +84,15 @@ Public Class StartTests
         Dim S = Simply_Hotel_2.My.MySettings.Default
         S.Zoomfaktor = 6
         S.CM_ReduktionProzent = 12.5
+        S.SonstigeZahlung = "Gutschein; Hotelcard"
         ExportSettings(Ordner)
         S.Zoomfaktor = 4
         S.CM_ReduktionProzent = 0
+        S.SonstigeZahlung = ""
         ImportSettings(Ordner)
         Assert.Equal(6, S.Zoomfaktor)
         Assert.Equal(12.5, S.CM_ReduktionProzent)
+        Assert.Equal("Gutschein; Hotelcard", S.SonstigeZahlung)
+        S.SonstigeZahlung = ""
     End Sub
 End Class
