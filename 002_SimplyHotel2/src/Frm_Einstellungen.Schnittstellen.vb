@@ -132,8 +132,11 @@ Partial Public Class Frm_Einstellungen
         FolderBrowserDialog1.ShowNewFolderButton = True
         FolderBrowserDialog1.SelectedPath = My.Computer.FileSystem.SpecialDirectories.Desktop
         If FolderBrowserDialog1.ShowDialog = DialogResult.OK Then
-            EFSTABackupV2(FolderBrowserDialog1.SelectedPath)
-            MessageBox.Show("Das EFR Backup wurde unter " & FolderBrowserDialog1.SelectedPath & " im gespeichert.", "EFR Backup vollständig", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If EFSTABackupV2(FolderBrowserDialog1.SelectedPath) Then
+                MessageBox.Show("Das EFR Backup wurde unter " & FolderBrowserDialog1.SelectedPath & " im gespeichert.", "EFR Backup vollständig", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                MessageBox.Show("Das EFR Backup konnte nicht erstellt werden!", "EFR Backup fehlgeschlagen", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         End If
 
         Me.Cursor = Cursors.Default

@@ -84,9 +84,12 @@ Module mdl_EFSTA
                                    & vbCrLf & vbCrLf & EFSTA_TRAC_Warning,
                                    "Signaturkarte nicht erreichbar", MessageBoxButtons.OK,
                                    MessageBoxIcon.Warning)
-                    ' EFR_Restart is called inside this Try, so a failed restart raises into the
-                    ' Catch below and the call returns "ERROR".
-                    EFR_Restart()
+                    ' A failed restart is only logged: the reply above is still returned.
+                    Try
+                        EFR_Restart()
+                    Catch ex As Exception
+                        Frm_Hauptform.RichTextBox_FiscalLog.Text += "CATCH ERROR: " & ex.Message & vbCrLf
+                    End Try
                     My.Settings.EFSTA_STATE_AnzahlAusgefallen += 1
                 Else
                     ' The failure counter goes up on every failed path and drops to 0 only on a
@@ -321,7 +324,7 @@ Module mdl_EFSTA
         End Try
     End Sub
 
-    Public Sub EFSTABackupV2(ByVal Zielordner As String)
+    Public Function EFSTABackupV2(ByVal Zielordner As String) As Boolean
         ' The name depends on EFSTA_STATE_RNcloud from the last state query, e.g.
         ' "OFFLINEREGISTER.K1_Backup.zip".
         Dim Zieldatei As String = IO.Path.Combine(Zielordner, IO.Path.GetFileName(EFSTA_STATE_RNcloud & "." & My.Settings.EFSTA_Kassennummer & "_Backup.zip"))
@@ -355,12 +358,15 @@ Module mdl_EFSTA
                 End If
                 Stream.SaveToFile(Zieldatei)
                 Stream.Close()
+                Return True
             End If
         Catch ex As Exception
 
         End Try
+        ' Reached when the register did not answer 200 or the download or save failed.
+        Return False
 
-    End Sub
+    End Function
 
     Public Sub EFR_Restart()
         Dim WebRequest As WebRequest

@@ -187,6 +187,17 @@ Public Class EfstaTests
     End Sub
 
     <Fact>
+    Public Sub BackupLiegtImZielordnerUndOhneDienstWirdKeinErfolgGemeldet()
+        Land(1)
+        Zahle(20, New List(Of String))
+
+        Assert.True(EFSTABackupV2(Ordner))
+        Assert.True(IO.File.Exists(IO.Path.Combine(Ordner, "OFFLINEREGISTER." & Kasse & "_Backup.zip")))
+        Einstellungen.EFSTA_IP = "127.0.0.2"
+        Assert.False(EFSTABackupV2(Ordner))
+    End Sub
+
+    <Fact>
     Public Sub OhneDienstMeldetDieZahlungDenFehlerUndSpeichertNichts()
         Land(1)
         Einstellungen.EFSTA_IP = "127.0.0.2"
