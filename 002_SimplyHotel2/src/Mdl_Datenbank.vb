@@ -640,7 +640,7 @@ Module Mdl_Datenbank
         ' Boolean fields are written as True or False text, which Jet SQL accepts as literals. The
         ' six "?" before them and the seven after them must match the order of the values passed
         ' below.
-        sSQL = "INSERT INTO reservierungenDetails (reservierungsnummer, gastadresse, rechnungsadresse, Zimmerpreisgestaltung, Erwachsene, Kinder, PreisProPerson, ZimmerFix, barrierefrei, Haustier, KeineOrtstaxe, Zustellbett, Parkplatz, Geburtstag, Unvertraeglichkeit, Marketingcode, Bearbeiter, KundenAdressememo, Rechnungsadressememo, Deposit, CMUniqueID, Herkunft, ReserveDBL) values (?, ?, ?, ?, ?, ?, " & ReservierungenDetails(1).PreisProPerson.ToString & ", " & ReservierungenDetails(1).ZimmerFix.ToString & " , " & ReservierungenDetails(1).barrierefrei.ToString & ", " & ReservierungenDetails(1).Haustier.ToString & ", " & ReservierungenDetails(1).KeineOrtstaxe.ToString & ", " & ReservierungenDetails(1).Zustellbett.ToString & ", " & ReservierungenDetails(1).Parkplatz.ToString & ", " & ReservierungenDetails(1).Geburtstag.ToString & ", " & ReservierungenDetails(1).Unvertraeglichkeit.ToString & ", ?, ?, ?, ?, ?, ?, ?, " & ReservierungenDetails(1).ReserveDBL.ToString & ");"
+        sSQL = "INSERT INTO reservierungenDetails (reservierungsnummer, gastadresse, rechnungsadresse, Zimmerpreisgestaltung, Erwachsene, Kinder, PreisProPerson, ZimmerFix, barrierefrei, Haustier, KeineOrtstaxe, Zustellbett, Parkplatz, Geburtstag, Unvertraeglichkeit, Marketingcode, Bearbeiter, KundenAdressememo, Rechnungsadressememo, Deposit, CMUniqueID, Herkunft, ReserveDBL) values (?, ?, ?, ?, ?, ?, " & ReservierungenDetails(1).PreisProPerson.ToString & ", " & ReservierungenDetails(1).ZimmerFix.ToString & " , " & ReservierungenDetails(1).barrierefrei.ToString & ", " & ReservierungenDetails(1).Haustier.ToString & ", " & ReservierungenDetails(1).KeineOrtstaxe.ToString & ", " & ReservierungenDetails(1).Zustellbett.ToString & ", " & ReservierungenDetails(1).Parkplatz.ToString & ", " & ReservierungenDetails(1).Geburtstag.ToString & ", " & ReservierungenDetails(1).Unvertraeglichkeit.ToString & ", ?, ?, ?, ?, ?, ?, ?, " & ReservierungenDetails(1).ReserveDBL.ToString(Globalization.CultureInfo.InvariantCulture) & ");"
         Dim cmd2 As OleDbCommand = New OleDbCommand(sSQL, objDBConn2)
         FuegeParameterHinzu(cmd2, ReservierungenDetails(1).reservierungsnummer, ReservierungenDetails(1).gastadresse, ReservierungenDetails(1).rechnungsadresse, ReservierungenDetails(1).Zimmerpreisgestaltung.ToString, ReservierungenDetails(1).Erwachsene.ToString, ReservierungenDetails(1).Kinder.ToString, ReservierungenDetails(1).Marketingcode, ReservierungenDetails(1).Bearbeiter, ReservierungenDetails(1).KundenAdressememo, ReservierungenDetails(1).RechnungsAdressememo, ReservierungenDetails(1).Deposit.ToString, ReservierungenDetails(1).CMUniqueID, ReservierungenDetails(1).Herkunft)
         cmd2.ExecuteNonQuery()
@@ -783,7 +783,8 @@ Module Mdl_Datenbank
             ' Dates are compared as midnight literals, so any time of day in CheckVon or Checkbis
             ' is dropped. The strict comparisons let a stay that leaves on the arrival day, or
             ' arrives on the departure day, share the room. Status 7 bookings never block.
-            .CommandText = "SELECT TOP 1 * FROM reservierungen WHERE ((von <= #" & CheckVon.ToString("yyyy-MM-dd") & "# AND bis >= #" & Checkbis.ToString("yyyy-MM-dd") & "#) OR (von < #" & CheckVon.ToString("yyyy-MM-dd") & "# AND bis < #" & Checkbis.ToString("yyyy-MM-dd") & "# AND bis > #" & CheckVon.ToString("yyyy-MM-dd") & "#) OR (von > #" & CheckVon.ToString("yyyy-MM-dd") & "# AND von < #" & Checkbis.ToString("yyyy-MM-dd") & "# AND bis > #" & Checkbis.ToString("yyyy-MM-dd") & "#) OR (von > #" & CheckVon.ToString("yyyy-MM-dd") & "# AND bis <= #" & Checkbis.ToString("yyyy-MM-dd") & "#)) AND Zimmernummer=" & CheckZimmernummer.ToString & " AND status<>7"
+            .CommandText = "SELECT TOP 1 * FROM reservierungen WHERE ((von <= #" & CheckVon.ToString("yyyy-MM-dd") & "# AND bis >= #" & Checkbis.ToString("yyyy-MM-dd") & "#) OR (von < #" & CheckVon.ToString("yyyy-MM-dd") & "# AND bis < #" & Checkbis.ToString("yyyy-MM-dd") & "# AND bis > #" & CheckVon.ToString("yyyy-MM-dd") & "#) OR (von > #" & CheckVon.ToString("yyyy-MM-dd") & "# AND von < #" & Checkbis.ToString("yyyy-MM-dd") & "# AND bis > #" & Checkbis.ToString("yyyy-MM-dd") & "#) OR (von > #" & CheckVon.ToString("yyyy-MM-dd") & "# AND bis <= #" & Checkbis.ToString("yyyy-MM-dd") & "#)) AND Zimmernummer=" & CheckZimmernummer.ToString & " AND status<>7 AND reservierungsnummer<>?"
+            .Parameters.AddWithValue("?", EigeneResNr)
         End With
         objDBConn.Open()
         Dim objDBReader = objDbcommand.ExecuteReader()
@@ -794,9 +795,9 @@ Module Mdl_Datenbank
         Do While objDBReader.Read()
             Dim ResGefunden As String = objDBReader("reservierungsnummer").ToString
             ZimmerBelegtDurchGlobalMessage = ResGefunden.ToString
-            ' TOP 1 means at most one row is read. The room counts as free when nothing is found,
-            ' or when the row found is the caller's own booking, so editing a booking does not
-            ' collide with itself.
+            ' TOP 1 means at most one row is read. The caller's own booking is left out by the
+            ' query, so editing a booking does not collide with itself and any other booking in
+            ' the room is found.
             If EigeneResNr = ResGefunden Then
                 Frei = 0
             Else
@@ -1188,6 +1189,7 @@ Module Mdl_Datenbank
 
         objDBConn.Open()
         Dim objDBReader = objDbcommand.ExecuteReader()
+        AktuellerGast(index) = New Gast_struct
         Do While objDBReader.Read()
             AktuellerGast(index).Kundennummer = objDBReader("Kundennummer").ToString
             AktuellerGast(index).anrede = objDBReader("anrede").ToString
@@ -1220,8 +1222,8 @@ Module Mdl_Datenbank
 
         'Ungültige kundennummer = 0
         If AktuellerGast(index).Kundennummer = Nothing Then
-            ' Kundennummer is Nothing only if no row has been written into this slot. All fields
-            ' are then set to empty values and a placeholder birth date.
+            ' Kundennummer is Nothing only if no row was found. All fields are then set to empty
+            ' values and a placeholder birth date.
             AktuellerGast(index).Kundennummer = ""
             AktuellerGast(index).anrede = ""
             AktuellerGast(index).titel = ""
@@ -2457,7 +2459,7 @@ Module Mdl_Datenbank
         ' ReservierungsnummerInSH.
         If ArchivierteAnzeigen = False Then
             If Not Suchstring = "" Then
-                objDbcommand.CommandText = "SELECT * FROM cm WHERE (UniqueID =? OR Vorname LIKE ? OR Nachname LIKE ? OR ResGuestRPH LIKE ? OR StrasseNummer LIKE ? OR Stadt LIKE ? OR Telefon LIKE ? OR Email LIKE ? AND ReservierungsnummerInSH='') ORDER by CreateDateTime;"
+                objDbcommand.CommandText = "SELECT * FROM cm WHERE (UniqueID =? OR Vorname LIKE ? OR Nachname LIKE ? OR ResGuestRPH LIKE ? OR StrasseNummer LIKE ? OR Stadt LIKE ? OR Telefon LIKE ? OR Email LIKE ?) AND ReservierungsnummerInSH='' ORDER by CreateDateTime;"
                 ' The exact UniqueID comes first, then the seven LIKE values, in the same order as
                 ' the placeholders.
                 objDbcommand.Parameters.AddWithValue("?", Suchstring)

@@ -72,6 +72,13 @@ Public Class BuchungTests
         Assert.Equal(1, BuchungsPositionen(2).ArtDerPosition)
         Assert.Equal(6.0, BuchungsPositionen(2).Menge)
         Assert.Equal(2.0, BuchungsPositionen(2).Preis)
+
+        ' A meal plan stored as a fraction under German number format.
+        LadeReservierungsDetails(Nr)
+        ReservierungenDetails(1).ReserveDBL = 1.5
+        SpeichereReservierungKomplett()
+        LadeReservierungsDetails(Nr)
+        Assert.Equal(1.5, ReservierungenDetails(1).ReserveDBL)
     End Sub
 
     <Fact>
@@ -109,6 +116,22 @@ Public Class BuchungTests
         LadeBuchungenMitSQLString("SELECT * FROM reservierungen WHERE zimmernummer=3")
         Assert.Equal(1, MaxReservierungengeladen)
         Assert.Equal(#4/10/2030#, Reservierungen(1).von)
+        F.Close()
+
+        ' The first booking, stretched over the next one, is refused as well.
+        Dim Erste As String = Reservierungen(1).reservierungsnummer
+        Threading.Thread.Sleep(1100)
+        LadeReservierungsDetails("", 3, #4/14/2030#, #4/18/2030#)
+        OeffneBuchung().Button_Speichern.PerformClick()
+        LadeReservierungsDetails(Erste)
+        AktuelleReservierungInBearbeitung = Erste
+        F = OeffneBuchung()
+        F.MonthCalendarVon.SetDate(#4/9/2030#)
+        F.MonthCalendarBis.SetDate(#4/16/2030#)
+        F.Button_Speichern.PerformClick()
+        Assert.True(F.Visible)
+        LadeReservierungsDetails(Erste)
+        Assert.Equal(#4/14/2030#, ReservierungenDetails(1).bis)
         F.Close()
     End Sub
 

@@ -163,6 +163,9 @@ Public Class ChannelmanagerTests
         LadeCM("R1001", True)
         Assert.Equal(1, MaxCMLokalUnbearbeitet)
         Assert.Equal(B.reservierungsnummer, CMResFormDatabase(0).ReservierungsnummerInSH)
+        ' Searched without the archive, the booked entry is not listed.
+        LadeCM("Muster")
+        Assert.Equal(0, MaxCMLokalUnbearbeitet)
     End Sub
 
     <Fact>

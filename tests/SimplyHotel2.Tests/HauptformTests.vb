@@ -1,4 +1,4 @@
-' Main window (Frm_Hauptform): navigation, bars under the mouse, room cleaning, note, calendar notes, finance export.
+' Main window (Frm_Hauptform): navigation, bars under the mouse, room cleaning, note, calendar notes, finance export, guest sheet.
 <Collection("Programmzustand")>
 Public Class HauptformTests
     Implements IDisposable
@@ -125,6 +125,26 @@ Public Class HauptformTests
 
         Ereignis(F.Panel_Buchungsflaeche, "OnMouseMove", New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.None, 0, Mitte.X, Mitte.Y + RasterY, 0))
         Assert.Equal(0, AktuellerReservierungsIndexMouseOver)
+    End Sub
+
+    <Fact>
+    Public Sub GaesteblattEinerBuchungOhneGastZeigtKeinenFrueherenGast()
+        ErstelleDatenbank(IO.Path.Combine(Ordner, "gast.sh2"), Gaststructure, "gast")
+        Dim Nr As String = NeueBuchung(3, Today, Today.AddDays(3))
+        ReservierungenDetails(1).gastadresse = "100099"
+        SpeichereReservierungKomplett()
+        Oeffne()
+        AktuellerReservierungsIndexMouseOver = Index(Nr)
+        AktuellerGast(1) = New Gast_struct With {.Kundennummer = "100001", .nachname = "Vorher"}
+        Dim T As New Windows.Forms.Timer With {.Interval = 300}
+        AddHandler T.Tick, Sub() Simply_Hotel_2.My.MyProject.Forms.Frm_PDFViewer.Close()
+        T.Start()
+
+        F.ToolStripMenuItem8.PerformClick()
+        T.Stop()
+
+        Assert.Equal("", AktuellerGast(1).nachname)
+        Assert.Equal("", AktuellerGast(1).Kundennummer)
     End Sub
 
     <Fact>
