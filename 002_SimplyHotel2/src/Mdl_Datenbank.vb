@@ -798,11 +798,7 @@ Module Mdl_Datenbank
             ' TOP 1 means at most one row is read. The caller's own booking is left out by the
             ' query, so editing a booking does not collide with itself and any other booking in
             ' the room is found.
-            If EigeneResNr = ResGefunden Then
-                Frei = 0
-            Else
-                Frei = 1
-            End If
+            Frei = 1
         Loop
         objDBReader.Close()
         objDBConn.Close()

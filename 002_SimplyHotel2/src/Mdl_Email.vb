@@ -1,4 +1,4 @@
-﻿Imports Limilabs.Mail
+Imports Limilabs.Mail
 Imports Limilabs.Mail.Headers
 
 Module mdl_Email
